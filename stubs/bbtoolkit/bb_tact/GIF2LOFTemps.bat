@@ -1,0 +1,2 @@
+#!/bin/sh
+exec mono "$(dirname "$0")/../bin/bbtoolkit.exe" GIF2LOFTemps "$@"
