@@ -528,7 +528,7 @@ Partial Public Class Form1
                 Einzelbild_geladen = True
 
                 ' One palette is set once for every file in the list.
-                Set_palette("single", Nothing)
+                Set_palette("backtogame", Nothing)
 
                 For Each quelldatei As String In DateiListe_backtogamefile
 
@@ -553,7 +553,7 @@ Partial Public Class Form1
 
                 Einzelbild_geladen = True
 
-                Set_palette("single", Nothing)
+                Set_palette("backtogame", Nothing)
 
                 Aktuelle_Datei = pfad_letztes_verzeichnis_backtogamefolder
                 ' The whole folder goes to the toolkit in one call, so the bar runs as a marquee

@@ -16,10 +16,12 @@ Partial Public Class Form1
         ' ACTION is compared case-insensitively.
         Select Case ACTION.ToLower
 
-            Case "single"
+            Case "single", "backtogame"
+                ' Tab 1's list, or for the back-to-game runs tab 4's list with the same entries.
+                Dim palettenliste As ComboBox = If(ACTION.ToLower = "backtogame", ComboBox_select_palette, ComboBox_naming_single)
                 ' Entries 0–4 map to XCOM1 palettes 0–4, and entries 5–8 to XCOM2 palettes 0, 1, 2
                 ' and 4. XCOM2 never uses number 3. Example: entry 7 gives XCOM2 palette 2.
-                Select Case ComboBox_naming_single.SelectedIndex
+                Select Case palettenliste.SelectedIndex
                     Case 0
                         palette_index = 0
                     Case 1
@@ -42,7 +44,7 @@ Partial Public Class Form1
 
                 ' The game is chosen separately from the number, so entries 0–4 load XCOM1 and all
                 ' others load XCOM2.
-                Select Case ComboBox_naming_single.SelectedIndex
+                Select Case palettenliste.SelectedIndex
                     Case 0, 1, 2, 3, 4
                         If Palette_aktualisieren("xcom1") = False Then
                             Return False
@@ -666,7 +668,9 @@ Partial Public Class Form1
         '-----------------processe finden und pid heraussuchen & ggfls. Killen
         Log_hinzufügen(Aktuelle_Datei, "Searching for running processes 'Java.exe'", True)
         Dim java_processes_found As Integer = 0
-        For Each p In Process.GetProcesses
+        ' Only java processes are listed: under Mono, reading the name of any other process throws
+        ' when that process ends while the list is walked.
+        For Each p In Process.GetProcessesByName("java")
             ' Case-insensitive compare on the bare process name, which carries no ".exe".
             If p.ProcessName.ToLower = "java" Then
                 java_processes_found += 1

@@ -200,18 +200,18 @@ Partial Public Class Form1
             Return False
         End If
 
-        ' An existing palette file is checked by byte count only against the built-in resource. A
+        ' An existing palette file is compared byte for byte with the built-in resource. A
         ' match is accepted without rewriting, and a mismatch falls through to the write below.
         If IO.File.Exists(pfad_palette) Then
 
             Select Case version.ToLower
                 Case "xcom1"
-                    If My.Computer.FileSystem.GetFileInfo(pfad_palette).Length = My.Resources.XCOM1_PALETTES.Length Then
+                    If My.Computer.FileSystem.ReadAllBytes(pfad_palette).SequenceEqual(My.Resources.XCOM1_PALETTES) Then
                         selected_palette = "XCOM1"
                         Return True
                     End If
                 Case "xcom2"
-                    If My.Computer.FileSystem.GetFileInfo(pfad_palette).Length = My.Resources.XCOM2_PALETTES.Length Then
+                    If My.Computer.FileSystem.ReadAllBytes(pfad_palette).SequenceEqual(My.Resources.XCOM2_PALETTES) Then
                         selected_palette = "XCOM2"
                         Return True
                     End If
@@ -226,7 +226,7 @@ Partial Public Class Form1
         End If
 
 
-        ' Reached when the palette file is missing or its size differs. WriteAllBytes with append
+        ' Reached when the palette file is missing or differs. WriteAllBytes with append
         ' False replaces the whole file.
         Select Case version.ToLower
             Case "xcom1"
@@ -299,16 +299,16 @@ Partial Public Class Form1
             Case "multiple"
 
                 ' The entry at index 0, 1 or 2 picks a multi-pass run, where durchgang (1-based)
-                ' chooses the name. Index 0 maps passes 1..9 to items 5..13, index 1 maps passes
-                ' 1..5 to items 5..9, and index 2 maps passes 1..4 to items 10..13. For example,
-                ' index 2 on pass 3 gives item 12. Indices 3..13 use the selected entry on every
-                ' pass, so the list needs at least 14 items in this order.
+                ' chooses the name. Index 0 maps passes 1..9 to items 3..11, index 1 maps passes
+                ' 1..5 to items 3..7, and index 2 maps passes 1..4 to items 8..11, the palettes
+                ' Set_palette converts with. For example, index 2 on pass 3 gives item 10. Indices
+                ' 3..11 use the selected entry on every pass.
                 Select Case ComboBox_naming_multiple.SelectedIndex
                     Case 0
                         Select Case durchgang - 1
                             Case 0, 1, 2, 3, 4, 5, 6, 7, 8
 
-                                palette_name = "(PALETTE " & ComboBox_naming_multiple.Items.Item(4 + durchgang).ToString.ToUpper & ")"
+                                palette_name = "(PALETTE " & ComboBox_naming_multiple.Items.Item(2 + durchgang).ToString.ToUpper & ")"
 
                             Case Else
                                 MessageBox.Show("Alternativer Dateiname - Case Else (1)", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -316,7 +316,7 @@ Partial Public Class Form1
                     Case 1
                         Select Case durchgang - 1
                             Case 0, 1, 2, 3, 4
-                                palette_name = "(PALETTE " & ComboBox_naming_multiple.Items.Item(4 + durchgang).ToString.ToUpper & ")"
+                                palette_name = "(PALETTE " & ComboBox_naming_multiple.Items.Item(2 + durchgang).ToString.ToUpper & ")"
                             Case Else
                                 MessageBox.Show("Alternativer Dateiname - Case Else (2)", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Select
@@ -325,7 +325,7 @@ Partial Public Class Form1
                         Select Case durchgang - 1
                             Case 0, 1, 2, 3
 
-                                palette_name = "(PALETTE " & ComboBox_naming_multiple.Items.Item(9 + durchgang).ToString.ToUpper & ")"
+                                palette_name = "(PALETTE " & ComboBox_naming_multiple.Items.Item(7 + durchgang).ToString.ToUpper & ")"
                             Case Else
                                 MessageBox.Show("Alternativer Dateiname - Case Else (3)", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Select
@@ -349,7 +349,7 @@ Partial Public Class Form1
                         Select Case durchgang - 1
                             Case 0, 1, 2, 3, 4, 5, 6, 7, 8
 
-                                palette_name = "(PALETTE " & ComboBox_naming_folder.Items.Item(4 + durchgang).ToString.ToUpper & ")"
+                                palette_name = "(PALETTE " & ComboBox_naming_folder.Items.Item(2 + durchgang).ToString.ToUpper & ")"
 
                             Case Else
                                 MessageBox.Show("Alternativer Dateiname - Case Else (5)", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -357,7 +357,7 @@ Partial Public Class Form1
                     Case 1
                         Select Case durchgang - 1
                             Case 0, 1, 2, 3, 4
-                                palette_name = "(PALETTE " & ComboBox_naming_folder.Items.Item(4 + durchgang).ToString.ToUpper & ")"
+                                palette_name = "(PALETTE " & ComboBox_naming_folder.Items.Item(2 + durchgang).ToString.ToUpper & ")"
                             Case Else
                                 MessageBox.Show("Alternativer Dateiname - Case Else (6)", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Select
@@ -366,7 +366,7 @@ Partial Public Class Form1
                         Select Case durchgang - 1
                             Case 0, 1, 2, 3
 
-                                palette_name = "(PALETTE " & ComboBox_naming_folder.Items.Item(9 + durchgang).ToString.ToUpper & ")"
+                                palette_name = "(PALETTE " & ComboBox_naming_folder.Items.Item(7 + durchgang).ToString.ToUpper & ")"
                             Case Else
                                 MessageBox.Show("Alternativer Dateiname - Case Else (7)", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Select

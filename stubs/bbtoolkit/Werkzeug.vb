@@ -3,7 +3,25 @@
 ' of it and does the format work itself. Every launcher in bb_tact starts it with its own name first.
 Module Werkzeug
 
+    Private Declare Function close Lib "libc" (fd As Integer) As Integer
+
+    ' Wie ein Skript, das nach seiner Ausgabe auf Eingabe wartet: die Ausgabe wird geschlossen (so
+    ' endet ReadToEnd des Aufrufers), dann wird gelesen, bis "EXIT" kommt oder die Eingabe endet.
     Function Main(args As String()) As Integer
+        Dim ergebnis As Integer = Ausfuehren(args)
+        Console.Out.Flush()
+        If Console.IsInputRedirected Then
+            close(1)
+            close(2)
+            Dim zeile As String
+            Do
+                zeile = Console.In.ReadLine
+            Loop Until zeile Is Nothing OrElse zeile = "EXIT"
+        End If
+        Return ergebnis
+    End Function
+
+    Private Function Ausfuehren(args As String()) As Integer
         Dim name As String = args(0).ToLower
         Dim argumente As String() = args.Skip(1).ToArray
 
