@@ -1,0 +1,175 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' The jobs of the program, run through Form1 as the program joins it, with the toolkit stand-in.
+Public Class Form1Tests
+
+    ' Small game files: SPK skips 256 pairs and copies 4 pixels; BDY repeats 5 128 times, then
+    ' copies 1, 2, 3; SCR holds its pixels; the PCK sprite has 2 empty rows, skips 3 and sets 2.
+    Private Shared ReadOnly SPK As Byte() = {&HFF, &HFF, 0, 1, &HFE, &HFF, 2, 0, 7, 8, 9, 10, &HFD, &HFF}
+    Private Shared ReadOnly BDY As Byte() = {129, 5, 2, 1, 2, 3}
+    Private Shared ReadOnly SCR As Byte() = Enumerable.Range(0, 640).Select(Function(i) CByte(i Mod 256)).ToArray
+    Private Shared ReadOnly PCK As Byte() = {2, &HFE, 3, 9, 9, &HFF}
+
+    Private Shared Function Bild_mit(laenge As Integer, ParamArray gesetzt As Integer()) As Byte()
+        ' gesetzt: Paare aus Position und Index
+        Dim pixel(laenge - 1) As Byte
+        For i = 0 To gesetzt.Length - 1 Step 2
+            pixel(gesetzt(i)) = CByte(gesetzt(i + 1))
+        Next
+        Return pixel
+    End Function
+
+    Private Shared Sub Einzeln(u As Umgebung, datei As String)
+        u.Setzen("pfad_letzte_datei", datei)
+        u.Aufruf("Start", "single", False)
+        u.Setzen("form_gesperrt", False) ' wie die Klick-Handler nach Start
+    End Sub
+
+    <Fact>
+    Public Sub Start_findet_Toolkit_und_legt_Ordner_an()
+        Using u As New Umgebung
+            u.Starten()
+            Assert.Equal(u.Toolkit, u.Feld("Pfad_bbtoolkit_ordner"))
+            For Each ordner In {"GEODATA", "GEOGRAPH", "UFOGRAPH", "TERRAIN"}
+                Assert.True(Directory.Exists(Path.Combine(Path.GetDirectoryName(u.Toolkit), ordner)), ordner)
+            Next
+            Assert.Equal(12, u.Feld("ComboBox_select_converter").Items.Count)
+            Assert.Equal(u.Ausgabe, u.Feld("DataGridView2")(0, 0).Value)
+            Assert.True(Umgebung.Formular("Bild").Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Einstellungen_und_Tooltips_bleiben_ueber_einen_Neustart()
+        Using u As New Umgebung
+            u.Starten()
+            Dim datei As String = u.Spieldatei("a.spk", SPK)
+            u.Setzen("pfad_letzte_datei", datei)
+            u.Feld("pfad_letzte_datei_multiple").Add(datei)
+            u.Feld("pfad_letzte_datei_multiple").Add(Path.Combine(u.Spiel, "weg.spk"))
+            u.Setzen("pfad_source", u.Spiel)
+            u.Feld("CheckBox1").Checked = False
+            Assert.False(u.Feld("ToolTip1").Active)
+            u.Aufruf("Form1_FormClosing", Nothing, New FormClosingEventArgs(CloseReason.UserClosing, False))
+
+            Directory.Delete(u.Spiel, True)
+            Directory.CreateDirectory(u.Spiel)
+            File.WriteAllBytes(datei, SPK)
+            u.Neu()
+            u.Starten()
+            Assert.Equal(datei, u.Feld("pfad_letzte_datei"))
+            ' Paths that are gone are dropped; the toolkit folder is kept as written
+            Assert.Equal({datei}, u.Feld("pfad_letzte_datei_multiple").ToArray)
+            Assert.Equal(u.Spiel, u.Feld("pfad_source"))
+            Assert.Equal(u.Ausgabe, u.Feld("pfad_bilder_ordner"))
+            Assert.Equal(u.Toolkit, u.Feld("Pfad_bbtoolkit_ordner"))
+            Assert.True(u.Feld("INFO_nicht_mehr_anzeigen"))
+            Assert.False(u.Feld("CheckBox1").Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Protokoll_gesamt_und_je_Datei_im_Logfenster()
+        Using u As New Umgebung
+            u.Starten()
+            u.Aufruf("Log_hinzufügen", "/a/X.spk", "eins", True)
+            u.Aufruf("Log_hinzufügen", "/A/x.SPK", "zwei", False)
+            u.Aufruf("Log_hinzufügen", "/a/x.spk", "drei", True)
+            u.Aufruf("Log_hinzufügen", "/b.scr", "vier", True)
+            u.Aufruf("Log_hinzufügen", "", "nichts", True)
+
+            Dim log As Form = Umgebung.Formular("Log")
+            Umgebung.Aufruf_bei(log, "Log_Load", Nothing, EventArgs.Empty)
+            Dim liste As ComboBox = u.Feld("ComboBox1", log)
+            Assert.Equal({"Total log", "/a/X.spk", "/b.scr"}, liste.Items.Cast(Of String).ToArray)
+            Dim gesamt As String = u.Feld("TextBox1", log).Text
+            Assert.Contains("zweidrei", gesamt)
+            Assert.Contains("vier", gesamt)
+            Assert.DoesNotContain("nichts", gesamt)
+            liste.SelectedIndex = 1
+            Dim einzeln As String = u.Feld("TextBox1", log).Text
+            Assert.Contains("eins", einzeln)
+            Assert.Contains("zweidrei", einzeln)
+            Assert.DoesNotContain("vier", einzeln)
+            Umgebung.Formular("Log") = Nothing
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("SPICONS.DAT", "misc", "spicons", "UFOGRAPH")>
+    <InlineData("detblob.dat", "misc", "detblob", "UFOGRAPH")>
+    <InlineData("medibits.dat", "misc", "medibits", "UFOGRAPH")>
+    <InlineData("scang.dat", "misc", "scang", "GEODATA")>
+    <InlineData("interwin.dat", "misc", "interwin", "GEODATA")>
+    <InlineData("texture.dat", "misc", "texture", "GEOGRAPH")>
+    <InlineData("LANG2.DAT", "misc", "lang", "GEODATA")>
+    <InlineData("biglets.dat", "misc", "fonts", "GEODATA")>
+    <InlineData("smallset.dat", "misc", "fonts", "GEODATA")>
+    Public Sub Spezielle_dat_Datei_waehlt_Converter_und_Ordner(name As String, converter As String, art As String, ordner As String)
+        Using u As New Umgebung
+            u.Starten()
+            Assert.True(u.Aufruf("Check_filetype", Path.Combine(u.Spiel, name)))
+            Assert.Equal(converter, u.Feld("erzwungener_converter"))
+            Assert.Equal(art, u.Feld("SpecialFile"))
+            Assert.Equal(Path.Combine(Path.GetDirectoryName(u.Toolkit), ordner), u.Feld("SpecialFileFolder"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Dateityp_Regeln_fuer_loftemps_tac01_pck_und_andere_dat()
+        Using u As New Umgebung
+            u.Starten()
+            Assert.True(u.Aufruf("Check_filetype", "/x/LOFTEMPS.DAT"))
+            Assert.Equal("loftemps", u.Feld("erzwungener_converter"))
+            Assert.True(u.Aufruf("Check_filetype", "/x/TAC01.SCR"))
+            Assert.Equal("spk", u.Feld("erzwungener_converter"))
+            Assert.True(u.Aufruf("Check_filetype", "/x/other.scr"))
+            Assert.Equal("", u.Feld("erzwungener_converter"))
+            Assert.False(u.Aufruf("Check_filetype", "/x/geobord.dat"))
+
+            Dim pck_datei As String = u.Spieldatei("u.pck", PCK)
+            Assert.False(u.Aufruf("Check_filetype", pck_datei))
+            u.Setzen("try_extract_pck", True)
+            Assert.True(u.Aufruf("Check_filetype", pck_datei))
+            Assert.Equal("spk", u.Feld("erzwungener_converter"))
+            u.Spieldatei("u.tab", {0, 0})
+            Assert.True(u.Aufruf("Check_filetype", pck_datei))
+            Assert.Equal("", u.Feld("erzwungener_converter"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Einzeldatei_jedes_Formats_wird_GIF_im_Ausgabeordner()
+        Using u As New Umgebung
+            u.Starten()
+            u.Spieldatei("t.tab", {0, 0})
+            Dim faelle = {
+                ("t.scr", SCR, "t.gif", SCR),
+                ("t.spk", SPK, "t.gif", Bild_mit(64000, 512, 7, 513, 8, 514, 9, 515, 10)),
+                ("t.bdy", BDY, "t.gif", Enumerable.Repeat(CByte(5), 128).Concat({1, 2, 3}).Concat(New Byte(64000 - 132) {}).ToArray),
+                ("t.pck", PCK, "t/t_000.gif", Bild_mit(1280, 67, 9, 68, 9))}
+            For Each fall In faelle
+                Einzeln(u, u.Spieldatei(fall.Item1, fall.Item2))
+                Dim farben As Color() = Nothing
+                Assert.Equal(fall.Item4, Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, fall.Item3), farben))
+                Assert.Equal(Umgebung.Farbe(1, 0, 9).ToArgb, farben(9).ToArgb)
+                Assert.False(File.Exists(Path.Combine(u.Spiel, fall.Item3)), fall.Item3)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Palette_oder_Namenswechsel_konvertiert_neu_mit_der_Palette_des_anderen_Spiels()
+        Using u As New Umgebung
+            u.Starten()
+            Einzeln(u, u.Spieldatei("t.scr", SCR))
+            u.Feld("CheckBox_naming_single").Checked = True
+            u.Feld("ComboBox_naming_single").SelectedIndex = 5
+            Dim farben As Color() = Nothing
+            Assert.Equal(SCR, Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, "t (PALETTE XCOM2 GEOSCAPE).gif"), farben))
+            Assert.Equal(Umgebung.Farbe(2, 0, 200).ToArgb, farben(200).ToArgb)
+            Assert.Equal(Umgebung.Palettendatei(2), File.ReadAllBytes(Path.Combine(Path.GetDirectoryName(u.Toolkit), "GEODATA", "PALETTES.dat")))
+        End Using
+    End Sub
+
+End Class
