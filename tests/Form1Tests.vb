@@ -172,4 +172,171 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("multiple")>
+    <InlineData("folder")>
+    Public Sub Alle_Paletten_jeder_Durchgang_traegt_den_Namen_seiner_Palette(aktion As String)
+        Dim namen = {"XCOM1 GEOSCAPE", "XCOM1 BASE", "XCOM1 GRAPHS", "XCOM1 RESEARCH", "XCOM1 TACTICAL", "XCOM2 GEOSCAPE", "XCOM2 UNKNOWN", "XCOM2 GRAPHS", "XCOM2 TACTICAL"}
+        Using u As New Umgebung
+            u.Starten()
+            Dim liste As ComboBox = u.Feld("ComboBox_naming_" & aktion)
+            u.Feld("CheckBox_naming_" & aktion).Checked = True
+            ' "Use all palettes", "... XCOM1 ...", "... XCOM2 ...": the palettes of their passes
+            For Each auswahl In {(0, namen), (1, namen.Take(5).ToArray), (2, namen.Skip(5).ToArray)}
+                liste.SelectedIndex = auswahl.Item1
+                For durchgang = 1 To auswahl.Item2.Length
+                    Assert.True(u.Aufruf("Set_palette", aktion, durchgang))
+                    Dim name As String = auswahl.Item2(durchgang - 1)
+                    Assert.Equal("(PALETTE " & name & ")", u.Aufruf("Alternative_fname_erstellen", durchgang, aktion))
+                    Assert.Equal(name.Substring(0, 5), u.Feld("selected_palette"))
+                    Assert.Equal(Array.IndexOf(If(name.StartsWith("XCOM1"), namen.Take(5), namen.Skip(5).Take(3).Concat({"", namen(8)})).ToArray, name), u.Feld("palette_index"))
+                Next
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Mehrere_Dateien_mit_allen_XCOM2_Paletten()
+        Using u As New Umgebung
+            u.Starten()
+            u.Feld("pfad_letzte_datei_multiple").Add(u.Spieldatei("a.scr", SCR))
+            u.Feld("pfad_letzte_datei_multiple").Add(u.Spieldatei("b.spk", SPK))
+            u.Feld("CheckBox_naming_multiple").Checked = True
+            u.Feld("ComboBox_naming_multiple").SelectedIndex = 2
+            u.Aufruf("Start", "multiple", False)
+            For Each palette In {(0, "GEOSCAPE"), (1, "UNKNOWN"), (2, "GRAPHS"), (4, "TACTICAL")}
+                Dim farben As Color() = Nothing
+                Assert.Equal(SCR, Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, "a (PALETTE XCOM2 " & palette.Item2 & ").gif"), farben))
+                Assert.Equal(Umgebung.Farbe(2, palette.Item1, 100).ToArgb, farben(100).ToArgb)
+                Assert.True(File.Exists(Path.Combine(u.Ausgabe, "b (PALETTE XCOM2 " & palette.Item2 & ").gif")))
+            Next
+            Assert.Equal(8, Directory.GetFiles(u.Ausgabe).Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Ordner_mit_und_ohne_Unterordner_und_Endungen()
+        Using u As New Umgebung
+            u.Starten()
+            u.Spieldatei("a.spk", SPK)
+            u.Spieldatei("unter/b.bdy", BDY)
+            u.Spieldatei("c.txt", SCR)
+            u.Setzen("pfad_source", u.Spiel)
+            u.Aufruf("Start", "folder", False)
+            Assert.Equal({"a.gif", "b.gif"}, Directory.GetFiles(u.Ausgabe).Select(Function(d) Path.GetFileName(d)).OrderBy(Function(d) d).ToArray)
+
+            Directory.Delete(u.Ausgabe, True)
+            Directory.CreateDirectory(u.Ausgabe)
+            u.Feld("CheckBox_include_subfolders").Checked = False
+            u.Feld("CheckBox_spk").Checked = False
+            u.Spieldatei("d.scr", SCR)
+            u.Aufruf("Start", "folder", False)
+            Assert.Equal({"d.gif"}, Directory.GetFiles(u.Ausgabe).Select(Function(d) Path.GetFileName(d)).ToArray)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Spezielle_dat_Dateien_werden_Ordner_oder_Bild()
+        Using u As New Umgebung
+            u.Starten()
+            Dim ufograph As String = Path.Combine(Path.GetDirectoryName(u.Toolkit), "UFOGRAPH")
+            Einzeln(u, u.Spieldatei("SPICONS.DAT", Enumerable.Range(0, 32 * 24 * 2).Select(Function(i) CByte(i Mod 7)).ToArray))
+            Assert.Equal(2, Directory.GetFiles(Path.Combine(u.Ausgabe, "SPICONS")).Length)
+            Assert.Equal(Enumerable.Range(32 * 24, 32 * 24).Select(Function(i) CByte(i Mod 7)), Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, "SPICONS", "spicons_001.gif")))
+            Assert.Empty(Directory.GetFileSystemEntries(ufograph))
+
+            Einzeln(u, u.Spieldatei("lang2.dat", SCR))
+            Assert.Equal(SCR, Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, "lang2.gif")))
+
+            Einzeln(u, u.Spieldatei("loftemps.dat", Enumerable.Repeat(CByte(&HFF), 64).ToArray))
+            Assert.Equal(Enumerable.Repeat(CByte(1), 256), Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, "loftemps", "LOFtemps_001.gif")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Zurueck_zu_Spieldateien_im_Ausgabeordner()
+        Using u As New Umgebung
+            u.Starten()
+            u.Spieldatei("t.tab", {0, 0})
+            For Each fall In {("t.scr", SCR, "RadioButton_toSCR"), ("t.spk", SPK, "RadioButton_toSPK"), ("t.bdy", BDY, "RadioButton_toBDY")}
+                Einzeln(u, u.Spieldatei(fall.Item1, fall.Item2))
+                Dim gif As String = Path.Combine(u.Spiel, "zurueck", "t.gif")
+                Directory.CreateDirectory(Path.GetDirectoryName(gif))
+                File.Move(Path.Combine(u.Ausgabe, "t.gif"), gif)
+                Dim pixel As Byte() = Umgebung.Gif_lesen(gif)
+                u.Feld(fall.Item3).Checked = True
+                u.Feld("DateiListe_backtogamefile").Clear()
+                u.Feld("DateiListe_backtogamefile").Add(gif)
+                u.Aufruf("Start", "backtogamefile", True)
+                Dim spieldatei As String = Path.Combine(u.Ausgabe, fall.Item1)
+                Assert.False(File.Exists(Path.ChangeExtension(gif, Path.GetExtension(fall.Item1))))
+                If fall.Item1 <> "t.bdy" Then Assert.Equal(fall.Item2, File.ReadAllBytes(spieldatei))
+                ' zurück zum GIF: dieselben Pixel
+                File.Delete(gif)
+                File.Move(spieldatei, Path.ChangeExtension(gif, Path.GetExtension(fall.Item1)))
+                Einzeln(u, Path.ChangeExtension(gif, Path.GetExtension(fall.Item1)))
+                Assert.Equal(pixel, Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, "t.gif")))
+            Next
+
+            Einzeln(u, u.Spieldatei("t.pck", PCK))
+            Dim ordner As String = Path.Combine(u.Spiel, "zurueck", "sprites")
+            Directory.Move(Path.Combine(u.Ausgabe, "t"), ordner)
+            u.Feld("RadioButton_toPCK").Checked = True
+            u.Feld("CheckBox_ignorepal").Checked = True
+            u.Setzen("pfad_letztes_verzeichnis_backtogamefolder", ordner)
+            u.Setzen("File_or_Folder", "Folder")
+            u.Aufruf("Start", "backtogamefolder", True)
+            Assert.Equal(PCK, File.ReadAllBytes(Path.Combine(u.Ausgabe, "sprites.pck")))
+            Assert.Equal(New Byte() {0, 0}, File.ReadAllBytes(Path.Combine(u.Ausgabe, "sprites.tab")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Zurueck_zur_Spieldatei_mit_der_Palette_von_Tab_4()
+        Using u As New Umgebung
+            u.Starten()
+            ' Ein GIF in den Farben von XCOM2 UNKNOWN; Tab 1 bleibt bei XCOM1 GEOSCAPE
+            u.Feld("ComboBox_naming_multiple").SelectedIndex = 9
+            u.Feld("pfad_letzte_datei_multiple").Add(u.Spieldatei("t.scr", SCR))
+            u.Aufruf("Start", "multiple", False)
+            Dim gif As String = Path.Combine(u.Spiel, "t.gif")
+            File.Move(Path.Combine(u.Ausgabe, "t.gif"), gif)
+            u.Feld("ComboBox_select_palette").SelectedIndex = 6
+            u.Feld("RadioButton_toSCR").Checked = True
+            u.Feld("DateiListe_backtogamefile").Add(gif)
+            u.Aufruf("Start", "backtogamefile", True)
+            Assert.Equal(SCR, File.ReadAllBytes(Path.Combine(u.Ausgabe, "t.scr")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Vorschauliste_zeigt_das_gewaehlte_Bild()
+        Using u As New Umgebung
+            u.Starten()
+            Einzeln(u, u.Spieldatei("a.scr", SCR))
+            Einzeln(u, u.Spieldatei("b.spk", SPK))
+            Dim bild As Form = Umgebung.Formular("Bild")
+            Dim liste As ComboBox = u.Feld("ComboBox1", bild)
+            Dim a As String = Path.Combine(u.Ausgabe, "a.gif")
+            Assert.Equal({a, Path.Combine(u.Ausgabe, "b.gif")}, liste.Items.Cast(Of String).ToArray)
+            liste.SelectedItem = a
+            Assert.Equal(New Size(320, 2), u.Feld("PictureBox1", bild).BackgroundImage.Size)
+            Assert.Equal(a, u.Feld("Label2", bild).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Keine_SPK_Datei_wird_gelistet_und_gibt_kein_GIF()
+        Using u As New Umgebung
+            u.Starten()
+            u.Setzen("try_extract_pck", True)
+            Dim datei As String = u.Spieldatei("falsch.pck", {1, 2, 3, 4})
+            Einzeln(u, datei)
+            Dim gelistet As List(Of String) = u.Feld("liste_not_a_spk_file")
+            Assert.Contains(datei, gelistet)
+            Assert.Empty(Directory.GetFiles(u.Ausgabe))
+            Assert.Empty(Directory.GetFiles(u.Spiel, "*.gif"))
+        End Using
+    End Sub
+
 End Class

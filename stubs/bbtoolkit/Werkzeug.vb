@@ -7,6 +7,7 @@ Module Werkzeug
 
     ' Wie ein Skript, das nach seiner Ausgabe auf Eingabe wartet: die Ausgabe wird geschlossen (so
     ' endet ReadToEnd des Aufrufers), dann wird gelesen, bis "EXIT" kommt oder die Eingabe endet.
+    ' Danach bleibt es kurz offen, denn der Aufrufer beendet den noch laufenden Prozess selbst.
     Function Main(args As String()) As Integer
         Dim ergebnis As Integer = Ausfuehren(args)
         Console.Out.Flush()
@@ -17,6 +18,7 @@ Module Werkzeug
             Do
                 zeile = Console.In.ReadLine
             Loop Until zeile Is Nothing OrElse zeile = "EXIT"
+            Threading.Thread.Sleep(5000)
         End If
         Return ergebnis
     End Function
