@@ -14,9 +14,10 @@ Public Class Bild
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' If anything fails, the picture and label keep their previous state.
         Try
-            Dim fs As New IO.FileStream(ComboBox1.SelectedItem.ToString, IO.FileMode.Open)
-            PictureBox1.BackgroundImage = New Bitmap(fs)
-            fs.Close()
+            ' The picture is copied, so the file is closed and the bitmap no longer needs it.
+            Using fs As New IO.FileStream(ComboBox1.SelectedItem.ToString, IO.FileMode.Open), geladen As New Bitmap(fs)
+                PictureBox1.BackgroundImage = New Bitmap(geladen)
+            End Using
             Label2.Text = ComboBox1.SelectedItem.ToString
             Label2.Visible = True
             zentrieren()

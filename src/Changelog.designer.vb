@@ -35,6 +35,7 @@ Partial Class changelog
         Me.TextBox1.Location = New System.Drawing.Point(13, 13)
         Me.TextBox1.Multiline = True
         Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.ReadOnly = True
         Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TextBox1.Size = New System.Drawing.Size(712, 565)
         Me.TextBox1.TabIndex = 0

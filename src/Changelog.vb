@@ -52,8 +52,8 @@ Public Class changelog
     End Sub
 
     ''' <summary>
-    ''' Discarding each typed character keeps the history uneditable while it can still be selected
-    ''' and scrolled.
+    ''' The box is read-only (so Delete, cut and paste change nothing) and each typed character is
+    ''' discarded; the history can still be selected and scrolled.
     ''' </summary>
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
         e.Handled = True

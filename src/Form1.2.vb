@@ -195,6 +195,14 @@ Partial Public Class Form1
             sOut = myProcess.StandardOutput
             sErr = myProcess.StandardError
 
+            ' EXIT is sent before the output is read, in case the script waits for console input,
+            ' so it can finish before being killed. Its error stream is drained meanwhile, so a
+            ' full error pipe can't stall it either.
+            If Not myProcess.HasExited Then
+                sIn.WriteLine("EXIT")
+            End If
+            sErr.ReadToEndAsync()
+
             strOutput = String.Empty
             strOutput = sOut.ReadToEnd()
 
@@ -202,12 +210,6 @@ Partial Public Class Form1
             ' into those bytes and re-read as UTF-8 (code page 65001). This keeps non-ASCII
             ' characters in its text intact.
             strOutput = Encoding.GetEncoding(65001).GetString(Encoding.Default.GetBytes(strOutput.ToString))
-
-            ' This sends EXIT in case the script is still waiting for console input, so it can
-            ' finish before being killed.
-            If Not myProcess.HasExited Then
-                sIn.WriteLine("EXIT")
-            End If
 
             sIn.Close()
             sOut.Close()

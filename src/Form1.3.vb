@@ -56,35 +56,35 @@ Partial Public Class Form1
 
             pfad_dateizaehlung = Path.Combine(Pfad_bbtoolkit_ordner, "convmisc.bat")
             If File.Exists(pfad_dateizaehlung) Then
-                pfad_bdy2gif = pfad_dateizaehlung
+                pfad_convmisc = pfad_dateizaehlung
                 Add_bbtool(pfad_dateizaehlung)
                 dateizähler = dateizähler + 1
             End If
 
             pfad_dateizaehlung = Path.Combine(Pfad_bbtoolkit_ordner, "gif2pck.bat")
             If File.Exists(pfad_dateizaehlung) Then
-                pfad_bdy2gif = pfad_dateizaehlung
+                pfad_gif2pck = pfad_dateizaehlung
                 Add_bbtool(pfad_dateizaehlung)
                 dateizähler = dateizähler + 1
             End If
 
             pfad_dateizaehlung = Path.Combine(Pfad_bbtoolkit_ordner, "gif2bdy.bat")
             If File.Exists(pfad_dateizaehlung) Then
-                pfad_bdy2gif = pfad_dateizaehlung
+                pfad_gif2bdy = pfad_dateizaehlung
                 Add_bbtool(pfad_dateizaehlung)
                 dateizähler = dateizähler + 1
             End If
 
             pfad_dateizaehlung = Path.Combine(Pfad_bbtoolkit_ordner, "gif2scr.bat")
             If File.Exists(pfad_dateizaehlung) Then
-                pfad_bdy2gif = pfad_dateizaehlung
+                pfad_gif2scr = pfad_dateizaehlung
                 Add_bbtool(pfad_dateizaehlung)
                 dateizähler = dateizähler + 1
             End If
 
             pfad_dateizaehlung = Path.Combine(Pfad_bbtoolkit_ordner, "gif2spk.bat")
             If File.Exists(pfad_dateizaehlung) Then
-                pfad_bdy2gif = pfad_dateizaehlung
+                pfad_gif2spk = pfad_dateizaehlung
                 Add_bbtool(pfad_dateizaehlung)
                 dateizähler = dateizähler + 1
             End If
@@ -105,7 +105,7 @@ Partial Public Class Form1
 
             pfad_dateizaehlung = Path.Combine(Pfad_bbtoolkit_ordner, "GIF2LOFTemps.bat")
             If File.Exists(pfad_dateizaehlung) Then
-                pfad_loftemps2bmp = pfad_dateizaehlung
+                pfad_gif2loftemps = pfad_dateizaehlung
                 Add_bbtool(pfad_dateizaehlung)
                 dateizähler = dateizähler + 1
             End If
@@ -395,7 +395,7 @@ Partial Public Class Form1
                     Aktuelle_Datei = quelldatei
                     My.Application.DoEvents()
 
-                    ProgressBar1.Value += 1
+                    ProgressBar1.Value += ANZAHL_bildchen
                     My.Application.DoEvents()
 
                     ' Each pass i converts the same file again with the palette Set_palette picks
@@ -484,7 +484,7 @@ Partial Public Class Form1
                     My.Application.DoEvents()
 
                     If Check_filetype(quelldatei) Then
-                        ProgressBar1.Value += 1
+                        ProgressBar1.Value += ANZAHL_bildchen
                         My.Application.DoEvents()
 
                         For i = 1 To ANZAHL_bildchen
@@ -504,7 +504,7 @@ Partial Public Class Form1
                                     liste_not_a_spk_file.Add(quelldatei)    'Liste aller Bilder, die nicht simpel konvertiert werden können.
 
                                     Bild.Label2.Text = "The following file ist not a 'spk'-file:" & vbNewLine & vbNewLine & quelldatei
-                                    Bild.Label2.Text = quelldatei
+                                    Bild.Label2.Visible = True
                                     Bild.zentrieren()
                                 Else
 
@@ -521,7 +521,7 @@ Partial Public Class Form1
             Case "backtogamefile"
                 ProgressBar1.Style = ProgressBarStyle.Blocks
 
-                ProgressBar1.Maximum = pfad_letzte_datei_multiple.Count
+                ProgressBar1.Maximum = DateiListe_backtogamefile.Count
                 ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
 
@@ -533,6 +533,7 @@ Partial Public Class Form1
                 For Each quelldatei As String In DateiListe_backtogamefile
 
                     Aktuelle_Datei = quelldatei
+                    ProgressBar1.Value += 1
 
                     My.Application.DoEvents()
                     ' A converted file is copied back only when the toolkit output contains no

@@ -405,14 +405,17 @@ Partial Public Class Form1
         Dim Ausgabemeldung As String = String.Empty
 
         If app_startet = True Then
-            ' Stdout is read to its end before stderr is touched, so this waits until the batch
-            ' script closes its output.
+            ' Stderr is read alongside, so a full error pipe can't stall the script. Stdout is read
+            ' to its end, so this waits until the batch script closes its output.
+            Dim Fehlerlesen As Threading.Tasks.Task(Of String) = sError.ReadToEndAsync
             Ausgabemeldung = sOutput.ReadToEnd
             ' Turns the text back into bytes with the system ANSI code page and decodes those
             ' bytes as UTF-8 (code page 65001).
             Ausgabemeldung = System.Text.Encoding.GetEncoding(65001).GetString(System.Text.Encoding.Default.GetBytes(Ausgabemeldung.ToString))
-            Fehlermeldung = sError.ReadToEnd
+            Fehlermeldung = Fehlerlesen.Result
         Else
+            ' Stderr is only drained, so a full error pipe can't stall the script.
+            sError.ReadToEndAsync()
             My.Application.DoEvents()
             Dim testTmpOutput As Boolean = False
             Dim already_typed As Boolean = False
@@ -557,13 +560,16 @@ Partial Public Class Form1
         Dim Ausgabemeldung As String = String.Empty
 
         If app_startet = True Then
+            ' Stderr is read alongside, as in the packing direction.
+            Dim Fehlerlesen As Threading.Tasks.Task(Of String) = sError.ReadToEndAsync
             Ausgabemeldung = sOutput.ReadToEnd
             ' Same UTF-8 re-decoding of the captured output as in the packing direction.
             Ausgabemeldung = System.Text.Encoding.GetEncoding(65001).GetString(System.Text.Encoding.Default.GetBytes(Ausgabemeldung.ToString))
-            Fehlermeldung = sError.ReadToEnd
+            Fehlermeldung = Fehlerlesen.Result
         Else
-            ' Only the "spk" converter takes this path. Stderr is not read here, so Fehlermeldung
-            ' stays empty.
+            ' Only the "spk" converter takes this path. Stderr is only drained here, so
+            ' Fehlermeldung stays empty.
+            sError.ReadToEndAsync()
             My.Application.DoEvents()
             Dim testTmpOutput As Boolean = False
             Dim already_typed As Boolean = False

@@ -126,6 +126,8 @@ Partial Public Class Form1
                 Catch ex As Exception
                     MessageBox.Show("Couldn't move diretory '" & TempFileFolder & "' to ' " & ZielFileName & "'", "WTF", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Log_hinzufügen(Dateiname, "Try to move directory '" & TempFileFolder & "' to '" & ZielFileName & "' --> FAILED", True)
+                    ' The GIFs stay in the temp folder, so that folder is named and previewed.
+                    ZielFileName = TempFileFolder
                 End Try
 
                 Bild.PictureBox1.BackgroundImage = My.Resources.no_image
@@ -160,8 +162,9 @@ Partial Public Class Form1
                             y1 = bild1.Height
                             x1 = bild1.Width
 
-                            Bild.PictureBox1.BackgroundImage = New System.Drawing.Bitmap(STREAM)
-                            Bild.PictureBox2.BackgroundImage = New System.Drawing.Bitmap(STREAM)
+                            ' Copies of the loaded GIF, so they don't need the stream once it is closed.
+                            Bild.PictureBox1.BackgroundImage = New System.Drawing.Bitmap(bild1)
+                            Bild.PictureBox2.BackgroundImage = New System.Drawing.Bitmap(bild1)
                             ' Both sides must be under 50 px to use PictureBox2. For example,
                             ' 32x40 goes to PictureBox2, while 32x64 goes to PictureBox1.
                             If y1 < 50 And x1 < 50 Then
@@ -171,6 +174,7 @@ Partial Public Class Form1
                                 Bild.PictureBox1.Visible = True
                                 Bild.PictureBox2.Visible = False
                             End If
+                            bild1.Dispose()
                             STREAM.Close()
 
                             Select Case Path.GetExtension(Dateiname).ToLower
@@ -207,9 +211,10 @@ Partial Public Class Form1
                 Exit Sub
             End If
         Else
-            ' The previous preview image is disposed before a new one is assigned, releasing its
-            ' resources.
+            ' The previous preview image is disposed and cleared before a new one is assigned,
+            ' releasing its resources; a run that makes no GIF leaves no disposed image behind.
             If Not Bild.PictureBox1.BackgroundImage Is Nothing Then Bild.PictureBox1.BackgroundImage.Dispose()
+            Bild.PictureBox1.BackgroundImage = Nothing
 
             ' The file route expects the result as a .gif next to the temp base. Example:
             ' "C:\x\MAN_3" becomes "C:\x\MAN_3.gif". For misc/loftemps names outside the special
@@ -301,9 +306,9 @@ Partial Public Class Form1
             Try 'ein Einzelbild zur Bildverwaltung anzeigen
                 ' The preview is only loaded when the move produced the target file.
                 If File.Exists(ZielFileName) Then
-                    Dim STREAM2 As New System.IO.FileStream(ZielFileName, IO.FileMode.Open)
-                    Bild.PictureBox1.BackgroundImage = New System.Drawing.Bitmap(STREAM2)
-                    STREAM2.Close()
+                    Using STREAM2 As New System.IO.FileStream(ZielFileName, IO.FileMode.Open), geladen As New System.Drawing.Bitmap(STREAM2)
+                        Bild.PictureBox1.BackgroundImage = New System.Drawing.Bitmap(geladen)
+                    End Using
                     Bild.Label2.Text = ZielFileName
                     Bild.Label2.Visible = True
                     Bild.zentrieren()
@@ -409,7 +414,10 @@ Partial Public Class Form1
 
     Private Sub ComboBox_naming_multiple_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_naming_multiple.SelectedIndexChanged
         If formload = True Then Exit Sub
+        Dim angehakt As Boolean = CheckBox_naming_multiple.Checked
         Label_naming("multiple")
+        ' When Label_naming ticks the box, its CheckedChanged handler has already asked and converted.
+        If CheckBox_naming_multiple.Checked <> angehakt Then Exit Sub
 
         If multibild_geladen = False Then Exit Sub
         If Check_form_gesperrt() = True Then Exit Sub

@@ -103,6 +103,12 @@ Partial Public Class Form1
     Dim pfad_bdy2gif As String = String.Empty
     Dim pfad_loftemps2gif As String = String.Empty
     Dim pfad_loftemps2bmp As String = String.Empty
+    Dim pfad_convmisc As String = String.Empty
+    Dim pfad_gif2pck As String = String.Empty
+    Dim pfad_gif2bdy As String = String.Empty
+    Dim pfad_gif2scr As String = String.Empty
+    Dim pfad_gif2spk As String = String.Empty
+    Dim pfad_gif2loftemps As String = String.Empty
     Dim protokoll As String = String.Empty
     ''' <summary>
     ''' Public fields can be read and set from outside this form. The dont_ask flags suppress a

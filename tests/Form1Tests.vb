@@ -19,6 +19,12 @@ Public Class Form1Tests
         Return pixel
     End Function
 
+    ' Ein Werkzeug, das zuerst viel auf seinen Fehlerkanal schreibt; nach 20 s Blockade gibt es auf.
+    Private Shared Sub Fehlerflut_vor(u As Umgebung, werkzeug As String)
+        Dim bat As String = Path.Combine(u.Toolkit, werkzeug & ".bat")
+        File.WriteAllText(bat, "#!/bin/sh" & vbLf & "head -c 100000 /dev/zero | timeout 20 cat >&2 || exit 1" & vbLf & File.ReadAllLines(bat)(1) & vbLf)
+    End Sub
+
     Private Shared Sub Einzeln(u As Umgebung, datei As String)
         u.Setzen("pfad_letzte_datei", datei)
         u.Aufruf("Start", "single", False)
@@ -36,6 +42,12 @@ Public Class Form1Tests
             Assert.Equal(12, u.Feld("ComboBox_select_converter").Items.Count)
             Assert.Equal(u.Ausgabe, u.Feld("DataGridView2")(0, 0).Value)
             Assert.True(Umgebung.Formular("Bild").Visible)
+
+            ' Ein Prüfskript, das nach seiner Kopfzeile auf Eingabe wartet, hält den Start nicht auf.
+            File.WriteAllText(Path.Combine(u.Toolkit, "spk2gif.bat"), "#!/bin/sh" & vbLf & "echo 'SPK to GIF Converter'" & vbLf & "timeout 20 head -n 1 >/dev/null" & vbLf)
+            Dim uhr As Stopwatch = Stopwatch.StartNew
+            u.Aufruf("Check_java")
+            Assert.True(uhr.Elapsed.TotalSeconds < 10, uhr.Elapsed.ToString)
         End Using
     End Sub
 
@@ -155,6 +167,11 @@ Public Class Form1Tests
                 Assert.Equal(Umgebung.Farbe(1, 0, 9).ToArgb, farben(9).ToArgb)
                 Assert.False(File.Exists(Path.Combine(u.Spiel, fall.Item3)), fall.Item3)
             Next
+
+            Fehlerflut_vor(u, "scr2gif")
+            File.Delete(Path.Combine(u.Ausgabe, "t.gif"))
+            Einzeln(u, Path.Combine(u.Spiel, "t.scr"))
+            Assert.Equal(SCR, Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, "t.gif")))
         End Using
     End Sub
 
@@ -201,6 +218,7 @@ Public Class Form1Tests
             u.Starten()
             u.Feld("pfad_letzte_datei_multiple").Add(u.Spieldatei("a.scr", SCR))
             u.Feld("pfad_letzte_datei_multiple").Add(u.Spieldatei("b.spk", SPK))
+            u.Feld("pfad_letzte_datei_multiple").Add(u.Spieldatei("c.bdy", {5})) ' abgebrochen: kein GIF
             u.Feld("CheckBox_naming_multiple").Checked = True
             u.Feld("ComboBox_naming_multiple").SelectedIndex = 2
             u.Aufruf("Start", "multiple", False)
@@ -211,6 +229,8 @@ Public Class Form1Tests
                 Assert.True(File.Exists(Path.Combine(u.Ausgabe, "b (PALETTE XCOM2 " & palette.Item2 & ").gif")))
             Next
             Assert.Equal(8, Directory.GetFiles(u.Ausgabe).Length)
+            ' Nach c.bdy hält die Vorschau kein freigegebenes Bild.
+            Assert.Null(u.Feld("PictureBox1", Umgebung.Formular("Bild")).BackgroundImage)
         End Using
     End Sub
 
@@ -304,6 +324,7 @@ Public Class Form1Tests
             u.Feld("ComboBox_select_palette").SelectedIndex = 6
             u.Feld("RadioButton_toSCR").Checked = True
             u.Feld("DateiListe_backtogamefile").Add(gif)
+            Fehlerflut_vor(u, "gif2scr")
             u.Aufruf("Start", "backtogamefile", True)
             Assert.Equal(SCR, File.ReadAllBytes(Path.Combine(u.Ausgabe, "t.scr")))
         End Using
