@@ -97,10 +97,13 @@ Partial Public Class Form1
             ' empty and the combined path is pfad_bilder_ordner itself. Example: "...\MAN_3.PCK"
             ' with naming off gives "<pfad_bilder_ordner>\MAN_3".
             ZielFileName = Path.Combine(pfad_bilder_ordner, ZielFileName)
+            ' A file in the output folder itself is decompressed right at its target, which is
+            ' then neither removed nor moved.
+            Dim schon_am_ziel As Boolean = Path.GetFullPath(TempFileFolder).ToLower = Path.GetFullPath(ZielFileName).ToLower
 
             ' The old target is removed so the move can reuse the same name. If removal fails, a
             ' numbered name is used instead.
-            If Directory.Exists(ZielFileName) Then
+            If Directory.Exists(ZielFileName) And Not schon_am_ziel Then
                 Try
                     My.Computer.FileSystem.DeleteDirectory(ZielFileName, FileIO.DeleteDirectoryOption.DeleteAllContents)
                     Log_hinzufügen(Dateiname, "Try to delete directory '" & ZielFileName & "' --> SUCCESSFUL", True)
@@ -121,7 +124,7 @@ Partial Public Class Form1
             ' Bild itself, and returns before the common Show at the end.
             If Directory.Exists(TempFileFolder) Then
                 Try
-                    My.Computer.FileSystem.MoveDirectory(TempFileFolder, ZielFileName)
+                    If Not schon_am_ziel Then My.Computer.FileSystem.MoveDirectory(TempFileFolder, ZielFileName)
                     Log_hinzufügen(Dateiname, "Try to move directory '" & TempFileFolder & "' to '" & ZielFileName & "' --> SUCCESSFUL", True)
                 Catch ex As Exception
                     MessageBox.Show("Couldn't move diretory '" & TempFileFolder & "' to ' " & ZielFileName & "'", "WTF", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -252,9 +255,13 @@ Partial Public Class Form1
 
             Bild.ComboBox1.SelectedItem = ZielFileName
 
+            ' A GIF made in the output folder itself is already at its target; it is neither
+            ' deleted nor moved.
+            Dim schon_am_ziel As Boolean = Path.GetFullPath(TempFileFolder).ToLower = Path.GetFullPath(ZielFileName).ToLower
+
             ' An existing GIF is deleted first so the move can take its name. If the delete fails,
             ' a numbered name is generated.
-            If File.Exists(ZielFileName) Then
+            If File.Exists(ZielFileName) And Not schon_am_ziel Then
                 Try
                     My.Computer.FileSystem.DeleteFile(ZielFileName)
                     Log_hinzufügen(Dateiname, "Try to delete existing file '" & ZielFileName & "' --> SUCCESSFUL", True)
@@ -273,7 +280,7 @@ Partial Public Class Form1
             Try
                 If File.Exists(TempFileFolder) Then
                     Try
-                        My.Computer.FileSystem.MoveFile(TempFileFolder, ZielFileName)
+                        If Not schon_am_ziel Then My.Computer.FileSystem.MoveFile(TempFileFolder, ZielFileName)
                         Log_hinzufügen(Dateiname, "Try to move file '" & TempFileFolder & "' to '" & ZielFileName & "' --> SUCCESSFUL", True)
                     Catch ex As Exception
                         Log_hinzufügen(Dateiname, "Try to move file '" & TempFileFolder & "' to '" & ZielFileName & "' --> FAILED", True)

@@ -168,6 +168,10 @@ Public Class Form1Tests
                 Assert.False(File.Exists(Path.Combine(u.Spiel, fall.Item3)), fall.Item3)
             Next
 
+            ' Eine Spieldatei im Ausgabeordner selbst: ihr GIF entsteht dort und bleibt.
+            Einzeln(u, u.Spieldatei(Path.Combine(u.Ausgabe, "t.scr"), SCR))
+            Assert.Equal(SCR, Umgebung.Gif_lesen(Path.Combine(u.Ausgabe, "t.gif")))
+
             Fehlerflut_vor(u, "scr2gif")
             File.Delete(Path.Combine(u.Ausgabe, "t.gif"))
             Einzeln(u, Path.Combine(u.Spiel, "t.scr"))
