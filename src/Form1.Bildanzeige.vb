@@ -3,9 +3,6 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "VARIABLES 1 - EXTRACT IMAGE USERCONTROLS"
-
-#End Region
 #Region "IMAGE FUNCTIONS"
     ''' <summary>
     ''' Moves the converter output (one GIF, or a folder of GIFs) to pfad_bilder_ordner under the
@@ -64,7 +61,6 @@ Partial Public Class Form1
                     ' Any other file under a forced converter is handled as a single GIF.
                     Case Else
                         ZielFileFolder = "datei" 'kann auch ein Ordner sein
-                        TempFileFolder = Path.Combine(Path.GetDirectoryName(Dateiname), Path.GetFileName(Dateiname)) 'wenn es ein gif nach GIMP entsteht: entweder ein Ordner mit mehreren Einzelbildern oder eine gif-Datei mit allen Einzelbildern
                         TempFileFolder = Dateiname
                 End Select
             Case Else 'ansonsten, wenn eine pixelgenaue Transparent-Farbe in der Palette vorhanden ist, ist es ein Bild

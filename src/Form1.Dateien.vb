@@ -401,16 +401,7 @@ Partial Public Class Form1
         ' Runs before any destination path below is built from pfad_bilder_ordner.
         Check_output_path_bilder_ordner()
 
-        Dim _info As String = String.Empty
-
-        Dim img_quelle_pcx As String = String.Empty
-        Dim img_quelle_txt As String = String.Empty
-        Dim img_ziel As String = String.Empty
-
-        Dim img_ziel2 As String
-
-        img_ziel = ""
-        img_ziel2 = IO.Path.Combine(pfad_bilder_ordner, img_ziel)
+        Dim img_ziel As String
 
         Dim datei_quelle_pck As String = ""
         Dim datei_quelle_tab As String = ""
@@ -426,14 +417,14 @@ Partial Public Class Form1
                 ' Single-file mode: the output sits next to the input with the same base name and
                 ' BacktoGameConverterExtension. For example, "C:\g\abc.pcx" with ".xyz" gives
                 ' "C:\g\abc.xyz".
-                img_ziel2 = IO.Path.Combine(IO.Path.GetDirectoryName(Dateiname), IO.Path.GetFileNameWithoutExtension(Dateiname))
-                img_ziel2 &= BacktoGameConverterExtension
+                img_ziel = IO.Path.Combine(IO.Path.GetDirectoryName(Dateiname), IO.Path.GetFileNameWithoutExtension(Dateiname))
+                img_ziel &= BacktoGameConverterExtension
 
-                If My.Computer.FileSystem.FileExists(img_ziel2) Then
+                If My.Computer.FileSystem.FileExists(img_ziel) Then
                     ' If the output already sits in the destination folder, copying it onto itself
                     ' and then deleting the source would remove the only copy, so nothing is
                     ' moved.
-                    If IO.Path.Combine(pfad_bilder_ordner, IO.Path.GetFileName(img_ziel2)) = IO.Path.Combine(IO.Path.GetDirectoryName(img_ziel2), IO.Path.GetFileName(img_ziel2)) Then
+                    If IO.Path.Combine(pfad_bilder_ordner, IO.Path.GetFileName(img_ziel)) = IO.Path.Combine(IO.Path.GetDirectoryName(img_ziel), IO.Path.GetFileName(img_ziel)) Then
                         Exit Sub
                     End If
                     ' Deleting only after a successful copy means a failed copy never loses the
@@ -442,8 +433,8 @@ Partial Public Class Form1
 
                     Try
                         ' The outcome is logged by a following call that completes this entry.
-                        Log_hinzufügen(Dateiname, "Try to copy file '" & img_ziel2 & "' to '" & pfad_bilder_ordner & "' --> ", False)
-                        My.Computer.FileSystem.CopyFile(img_ziel2, IO.Path.Combine(pfad_bilder_ordner, IO.Path.GetFileName(img_ziel2)), True)
+                        Log_hinzufügen(Dateiname, "Try to copy file '" & img_ziel & "' to '" & pfad_bilder_ordner & "' --> ", False)
+                        My.Computer.FileSystem.CopyFile(img_ziel, IO.Path.Combine(pfad_bilder_ordner, IO.Path.GetFileName(img_ziel)), True)
                         keinerline_ok = True
                         Log_hinzufügen(Dateiname, "SUCCESSFUL", True)
                     Catch ex As Exception
@@ -452,8 +443,8 @@ Partial Public Class Form1
 
                     If keinerline_ok Then
                         Try
-                            Log_hinzufügen(Dateiname, "Try to delete file '" & img_ziel2 & "' --> ", False)
-                            My.Computer.FileSystem.DeleteFile(img_ziel2)
+                            Log_hinzufügen(Dateiname, "Try to delete file '" & img_ziel & "' --> ", False)
+                            My.Computer.FileSystem.DeleteFile(img_ziel)
                             Log_hinzufügen(Dateiname, "SUCCESSFUL", True)
                         Catch ex As Exception
                             Log_hinzufügen(Dateiname, "FAILED", True)

@@ -80,20 +80,20 @@ Partial Public Class Form1
     End Sub
 
     Private Sub settooltips()
-        ToolTip1.SetToolTip(CheckBox_naming_folder, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
-        ToolTip1.SetToolTip(Label_naming_folder, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
-        ToolTip1.SetToolTip(CheckBox_naming_multiple, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
-        ToolTip1.SetToolTip(Label_naming_multiple, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
-        ToolTip1.SetToolTip(CheckBox_naming_single, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
-        ToolTip1.SetToolTip(Label_naming_single, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
+        ToolTip1.SetToolTip(CheckBox_naming_folder, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & vbCrLf & vbCrLf & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
+        ToolTip1.SetToolTip(Label_naming_folder, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & vbCrLf & vbCrLf & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
+        ToolTip1.SetToolTip(CheckBox_naming_multiple, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & vbCrLf & vbCrLf & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
+        ToolTip1.SetToolTip(Label_naming_multiple, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & vbCrLf & vbCrLf & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
+        ToolTip1.SetToolTip(CheckBox_naming_single, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & vbCrLf & vbCrLf & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
+        ToolTip1.SetToolTip(Label_naming_single, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & vbCrLf & vbCrLf & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
         ToolTip1.SetToolTip(CheckBox_largetab, "This parameter is required for certain TFTD sets, such as most of those in the Units folder.")
         ToolTip1.SetToolTip(CheckBox_ignorepal, "This parameter causes the tool to ignore the palette data within your image files and respect the pixel indexes instead.")
-        ToolTip1.SetToolTip(Button2, "Here you can choose the folder where the extracted images will be stored." & Chr(13) & Chr(10) & "Notice, that existing files will be overwritten without prompt!")
+        ToolTip1.SetToolTip(Button2, "Here you can choose the folder where the extracted images will be stored." & vbCrLf & "Notice, that existing files will be overwritten without prompt!")
         ToolTip1.SetToolTip(ComboBox_naming_single, "Here you must choose the palette which is used to extract the images.")
         ToolTip1.SetToolTip(ComboBox_naming_multiple, "Here you must choose the palette which is used to extract the images.")
         ToolTip1.SetToolTip(ComboBox_naming_folder, "Here you must choose the palette which is used to extract the images.")
         ToolTip1.SetToolTip(ComboBox_select_palette, "Here you must choose the palette which should be used.")
-        ToolTip1.SetToolTip(TabControl1, "Here you can switch through 4 Tabs." & Chr(13) & Chr(10) & "Tab1 is for choosing only one file to extract. You can fastly switch through the different palettes..." & Chr(13) & Chr(10) & "Tab2 is for choosing one or more files to extract." & Chr(13) & Chr(10) & "Tab3 is for extracting all choosen file-types of the selected folder." & Chr(13) & Chr(10) & "Tab4 is for converting GIFs back to gamefiles.")
+        ToolTip1.SetToolTip(TabControl1, "Here you can switch through 4 Tabs." & vbCrLf & "Tab1 is for choosing only one file to extract. You can fastly switch through the different palettes..." & vbCrLf & "Tab2 is for choosing one or more files to extract." & vbCrLf & "Tab3 is for extracting all choosen file-types of the selected folder." & vbCrLf & "Tab4 is for converting GIFs back to gamefiles.")
         ToolTip1.SetToolTip(RadioButton_toPCK, "Convert '.gif'-images or a complete folder (all included '.gif' & '.bmp'-files) back to '.pck' gamefiles")
         ToolTip1.SetToolTip(RadioButton_toBDY, "Convert '.gif'-images  back to '.bdy' gamefiles")
         ToolTip1.SetToolTip(RadioButton_toSCR, "Convert '.gif'-images back to '.scr' gamefiles")
@@ -168,25 +168,20 @@ Partial Public Class Form1
             ' Java is probed by running the toolkit's spk2gif.bat with no arguments. If its banner
             ' "SPK to GIF Converter" shows up in standard output, Java is taken as present. This
             ' needs Pfad_bbtoolkit_ordner to be set, so Check_bbtoolkit has to run first.
-            Dim Dateinname_temp As String = IO.Path.Combine(Pfad_bbtoolkit_ordner, "spk2gif.bat")
-            Dim arg As String
             Dim sOut As IO.StreamReader
             Dim sIn As IO.StreamWriter
             Dim sErr As IO.StreamReader
-            Dim sOUT_TEXT As New StringBuilder
-            Dim strOutput As String = String.Empty
-            Dim WD As String = Pfad_bbtoolkit_ordner
-            arg = String.Empty
+            Dim strOutput As String
             Dim myProcess = New Process()
             With myProcess.StartInfo
-                .FileName = Dateinname_temp
+                .FileName = IO.Path.Combine(Pfad_bbtoolkit_ordner, "spk2gif.bat")
                 .CreateNoWindow = True
-                .WorkingDirectory = WD
+                .WorkingDirectory = Pfad_bbtoolkit_ordner
                 .RedirectStandardInput = True
                 .RedirectStandardOutput = True
                 .RedirectStandardError = True
                 .UseShellExecute = False
-                .Arguments = arg
+                .Arguments = String.Empty
             End With
 
             myProcess.Start()
@@ -203,13 +198,12 @@ Partial Public Class Form1
             End If
             sErr.ReadToEndAsync()
 
-            strOutput = String.Empty
             strOutput = sOut.ReadToEnd()
 
             ' The tool's output was decoded with the default ANSI code page, so it is turned back
-            ' into those bytes and re-read as UTF-8 (code page 65001). This keeps non-ASCII
-            ' characters in its text intact.
-            strOutput = Encoding.GetEncoding(65001).GetString(Encoding.Default.GetBytes(strOutput.ToString))
+            ' into those bytes and re-read as UTF-8. This keeps non-ASCII characters in its text
+            ' intact.
+            strOutput = Encoding.UTF8.GetString(Encoding.Default.GetBytes(strOutput))
 
             sIn.Close()
             sOut.Close()
@@ -223,7 +217,7 @@ Partial Public Class Form1
             If strOutput.Contains("SPK to GIF Converter") Then
                 java_installed = True
             Else
-                If MessageBox.Show("It seems that JAVA Is Not installed!" & Chr(13) & Chr(10) & "Install JAVA from here: '" & JAVALink & "'" & Chr(13) & Chr(10) & "Hyperlink has been copied to your clipboard!" & Chr(13) & Chr(10) & "Try again?", "JAVA installed?", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+                If MessageBox.Show("It seems that JAVA Is Not installed!" & vbCrLf & "Install JAVA from here: '" & JAVALink & "'" & vbCrLf & "Hyperlink has been copied to your clipboard!" & vbCrLf & "Try again?", "JAVA installed?", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                     My.Computer.Clipboard.SetText(JAVALink)
                 Else
                     End
@@ -274,48 +268,46 @@ Partial Public Class Form1
         Using f As New StreamReader(pfad_settings, Encoding.UTF8)
             Do Until f.EndOfStream
                 lesen = f.ReadLine
-                Dim line As Boolean = True
 
-                ' Since line is True, each test is just StartsWith. The value starts two
-                ' characters after the first colon, skipping ": ". For example, in "Tooltips:
-                ' True" the colon is at index 8, so the value is read from index 10, giving
-                ' "True".
-                If line = lesen.StartsWith("PFAD BB-Toolkit: ") Then
+                ' The value starts two characters after the first colon, skipping ": ". For
+                ' example, in "Tooltips: True" the colon is at index 8, so the value is read from
+                ' index 10, giving "True".
+                If lesen.StartsWith("PFAD BB-Toolkit: ") Then
                     Pfad_bbtoolkit_ordner = lesen.Substring(lesen.IndexOf(":") + 2)
-                ElseIf line = lesen.StartsWith("PFAD Bilder-Ordner: ") Then
+                ElseIf lesen.StartsWith("PFAD Bilder-Ordner: ") Then
                     pfad_bilder_ordner = lesen.Substring(lesen.IndexOf(":") + 2)
                     ' Remembered paths that no longer exist are dropped. The toolkit folder and
                     ' the back-to-game folder are kept without this check.
                     If Not Directory.Exists(pfad_bilder_ordner) Then
                         pfad_bilder_ordner = String.Empty
                     End If
-                ElseIf line = lesen.StartsWith("Pfad letzte Datei: ") Then
+                ElseIf lesen.StartsWith("Pfad letzte Datei: ") Then
                     pfad_letzte_datei = lesen.Substring(lesen.IndexOf(":") + 2)
                     If Not File.Exists(pfad_letzte_datei) Then
                         pfad_letzte_datei = String.Empty
                     End If
-                ElseIf line = lesen.StartsWith("Pfad letzte Datei_multiple: ") Then
+                ElseIf lesen.StartsWith("Pfad letzte Datei_multiple: ") Then
                     If File.Exists(lesen.Substring(lesen.IndexOf(":") + 2)) Then
                         ' This appends to the existing list without clearing it, so reading the
                         ' file twice would repeat entries.
                         pfad_letzte_datei_multiple.Add(lesen.Substring(lesen.IndexOf(":") + 2))
                     End If
-                ElseIf line = lesen.StartsWith("Pfad letzte Datei_backtogamefile: ") Then
+                ElseIf lesen.StartsWith("Pfad letzte Datei_backtogamefile: ") Then
                     If File.Exists(lesen.Substring(lesen.IndexOf(":") + 2)) Then
                         pfad_letzte_datei_backtogamefiles = lesen.Substring(lesen.IndexOf(":") + 2)
                     End If
-                ElseIf line = lesen.StartsWith("PFAD source: ") Then
+                ElseIf lesen.StartsWith("PFAD source: ") Then
                     pfad_source = lesen.Substring(lesen.IndexOf(":") + 2)
                     If Not Directory.Exists(pfad_source) Then
                         pfad_source = String.Empty
                     End If
-                ElseIf line = lesen.StartsWith("Info nicht mehr anzeigen: ") Then
+                ElseIf lesen.StartsWith("Info nicht mehr anzeigen: ") Then
                     ' CBool throws if the stored text is not a valid Boolean, such as "True" or
                     ' "False".
                     INFO_nicht_mehr_anzeigen = CBool(lesen.Substring(lesen.IndexOf(":") + 2))
-                ElseIf line = lesen.StartsWith("Tooltips: ") Then
+                ElseIf lesen.StartsWith("Tooltips: ") Then
                     CheckBox1.Checked = CBool(lesen.Substring(lesen.IndexOf(":") + 2))
-                ElseIf line = lesen.StartsWith("Pfad letzte Datei_backtogamefolder: ") Then
+                ElseIf lesen.StartsWith("Pfad letzte Datei_backtogamefolder: ") Then
                     pfad_letztes_verzeichnis_backtogamefolder = lesen.Substring(lesen.IndexOf(":") + 2)
                 End If
             Loop
@@ -377,7 +369,7 @@ Partial Public Class Form1
 
     Private Function Bbtoolkit_info() As Boolean
         ' Yes means "check again", and the caller is expected to repeat the toolkit check.
-        If MessageBox.Show("Bomb Bloke's X-Com toolkit is needed." & Chr(13) & Chr(10) & "Download it here: '" & BBToolkitLink & "'" & Chr(13) & Chr(10) & "Extract Bomb Bloke's X-Com toolkit in the application directory or choose the location of the toolkit directory!" & Chr(13) & Chr(10) & "Check again?" & Chr(13) & Chr(10), "Bomb Bloke's X-Com toolkit needed", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show("Bomb Bloke's X-Com toolkit is needed." & vbCrLf & "Download it here: '" & BBToolkitLink & "'" & vbCrLf & "Extract Bomb Bloke's X-Com toolkit in the application directory or choose the location of the toolkit directory!" & vbCrLf & "Check again?" & vbCrLf, "Bomb Bloke's X-Com toolkit needed", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
             Return True
         Else
             Return False
@@ -385,7 +377,7 @@ Partial Public Class Form1
     End Function
 
     Private Function Bbtoolkit_unvollständig() As Boolean
-        If MessageBox.Show("The selected directory is incomplete. Some necessary files are missing!" & Chr(13) & Chr(10) & "Download Bomb Bloke's X-Com toolkit here: '" & BBToolkitLink & "'" & Chr(13) & Chr(10) & "Extract it in the application directory or choose the location of the toolkit directory!" & Chr(13) & Chr(10) & "Check again?" & Chr(13) & Chr(10), "Bomb Bloke's X-Com toolkit is incomplete", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show("The selected directory is incomplete. Some necessary files are missing!" & vbCrLf & "Download Bomb Bloke's X-Com toolkit here: '" & BBToolkitLink & "'" & vbCrLf & "Extract it in the application directory or choose the location of the toolkit directory!" & vbCrLf & "Check again?" & vbCrLf, "Bomb Bloke's X-Com toolkit is incomplete", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
             Return True
         Else
             Return False
@@ -393,7 +385,7 @@ Partial Public Class Form1
     End Function
 
     Private Function Bbtoolkit_falscherordner_info() As Boolean
-        If MessageBox.Show("Couldn't find Bomb Bloke's X-Com toolkit in the selected directory!" & Chr(13) & Chr(10) & "Download it here: '" & BBToolkitLink & "'" & Chr(13) & Chr(10) & "Extract Bomb Bloke's X-Com toolkit in the application directory or choose the location of the toolkit directory!" & Chr(13) & Chr(10) & "Check again?" & Chr(13) & Chr(10), "Bomb Bloke's X-Com toolkit not found.", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show("Couldn't find Bomb Bloke's X-Com toolkit in the selected directory!" & vbCrLf & "Download it here: '" & BBToolkitLink & "'" & vbCrLf & "Extract Bomb Bloke's X-Com toolkit in the application directory or choose the location of the toolkit directory!" & vbCrLf & "Check again?" & vbCrLf, "Bomb Bloke's X-Com toolkit not found.", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
             Return True
         Else
             Return False

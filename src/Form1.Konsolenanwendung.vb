@@ -326,11 +326,9 @@ Partial Public Class Form1
 
     Private Function KonsolenanwendungStarten_backtogame(ByVal dateiname As String) As String
         'Variabeln deklarieren
-        Dim arguments As String = Chr(34) & dateiname & Chr(34)
+        Dim arguments As String = ControlChars.Quote & dateiname & ControlChars.Quote
         Dim Anwendung As String
-        Dim input As String = String.Empty
         Dim app_startet As Boolean = True
-        Dim verzeichnis_bbtoolkit As String
 
         Select Case File_or_Folder
             Case "File"
@@ -374,7 +372,6 @@ Partial Public Class Form1
 
         'Batch-prozess aufrufen
         '-----------------
-        verzeichnis_bbtoolkit = (Pfad_bbtoolkit_ordner)
 
         'Process deklarieren
         Dim java As New Process()
@@ -383,7 +380,7 @@ Partial Public Class Form1
         With java.StartInfo
             .FileName = Anwendung
             .CreateNoWindow = True 'True = startet die konsolen-anwendung verdeckt; False, startet als reguläres Fenster
-            .WorkingDirectory = verzeichnis_bbtoolkit
+            .WorkingDirectory = Pfad_bbtoolkit_ordner
             .RedirectStandardInput = True
             .RedirectStandardOutput = True
             .RedirectStandardError = True
@@ -410,17 +407,15 @@ Partial Public Class Form1
             Dim Fehlerlesen As Threading.Tasks.Task(Of String) = sError.ReadToEndAsync
             Ausgabemeldung = sOutput.ReadToEnd
             ' Turns the text back into bytes with the system ANSI code page and decodes those
-            ' bytes as UTF-8 (code page 65001).
-            Ausgabemeldung = System.Text.Encoding.GetEncoding(65001).GetString(System.Text.Encoding.Default.GetBytes(Ausgabemeldung.ToString))
+            ' bytes as UTF-8.
+            Ausgabemeldung = System.Text.Encoding.UTF8.GetString(System.Text.Encoding.Default.GetBytes(Ausgabemeldung))
             Fehlermeldung = Fehlerlesen.Result
         Else
             ' Stderr is only drained, so a full error pipe can't stall the script.
             sError.ReadToEndAsync()
             My.Application.DoEvents()
             Dim testTmpOutput As Boolean = False
-            Dim already_typed As Boolean = False
             Do Until testTmpOutput = True
-                already_typed = False
                 Dim tmpOutput_line As String = String.Empty
                 Try
                     tmpOutput_line = sOutput.ReadLine
@@ -469,13 +464,11 @@ Partial Public Class Form1
 
     Private Function KonsolenanwendungStarten(ByVal dateiname As String) As String
         'Variabeln deklarieren
-        Dim arguments As String = String.Empty
         ' Default argument list is the quoted path followed by the palette index, e.g. "a.pck" 2.
         ' The misc and loftemps cases replace it.
-        arguments = Chr(34) & dateiname & Chr(34) & " " & palette_index.ToString
+        Dim arguments As String = ControlChars.Quote & dateiname & ControlChars.Quote & " " & palette_index
         Dim Anwendung As String
         Dim app_startet As Boolean = True
-        Dim input As String = String.Empty
 
         'Batch-prozess aufrufen
         '-----------------
@@ -488,7 +481,7 @@ Partial Public Class Form1
                 Anwendung = IO.Path.Combine(Pfad_bbtoolkit_ordner, fileextension.Substring(1) & "2gif.bat")
             Case "spk"
                 'hier sollen die Weltkarten o.ä. erzeugt werden...
-                If IO.Path.GetFileName(dateiname).ToString.ToLower = "tac01.scr" Then
+                If IO.Path.GetFileName(dateiname).ToLower = "tac01.scr" Then
                     'momentan werden Weltkarten Fehlerhaft generiert
                 Else
                     ' Records the java processes that exist before the toolkit starts, so the
@@ -531,14 +524,13 @@ Partial Public Class Form1
         End Select
 
         'Process deklarieren
-        Dim verzeichnis_bbtoolkit As String = (Pfad_bbtoolkit_ordner)
         Dim java As New Process()
 
         'ProcessStartInfo festlegen
         With java.StartInfo
             .FileName = Anwendung
             .CreateNoWindow = True 'True = startet die konsolen-anwendung verdeckt; False, startet als reguläres Fenster
-            .WorkingDirectory = verzeichnis_bbtoolkit
+            .WorkingDirectory = Pfad_bbtoolkit_ordner
             .RedirectStandardInput = True
             .RedirectStandardOutput = True
             .RedirectStandardError = True
@@ -564,7 +556,7 @@ Partial Public Class Form1
             Dim Fehlerlesen As Threading.Tasks.Task(Of String) = sError.ReadToEndAsync
             Ausgabemeldung = sOutput.ReadToEnd
             ' Same UTF-8 re-decoding of the captured output as in the packing direction.
-            Ausgabemeldung = System.Text.Encoding.GetEncoding(65001).GetString(System.Text.Encoding.Default.GetBytes(Ausgabemeldung.ToString))
+            Ausgabemeldung = System.Text.Encoding.UTF8.GetString(System.Text.Encoding.Default.GetBytes(Ausgabemeldung))
             Fehlermeldung = Fehlerlesen.Result
         Else
             ' Only the "spk" converter takes this path. Stderr is only drained here, so
@@ -572,9 +564,7 @@ Partial Public Class Form1
             sError.ReadToEndAsync()
             My.Application.DoEvents()
             Dim testTmpOutput As Boolean = False
-            Dim already_typed As Boolean = False
             Do Until testTmpOutput = True
-                already_typed = False
                 Dim tmpOutput_line As String = String.Empty
                 Try
                     ' At end of stream ReadLine returns Nothing, so the Contains call below throws
@@ -619,7 +609,7 @@ Partial Public Class Form1
         If erzwungener_converter = "spk" Then
             ' Same tac01.scr exclusion as before the run, so both snapshot calls are skipped
             ' together.
-            If IO.Path.GetFileName(dateiname).ToString.ToLower = "tac01.scr" Then
+            If IO.Path.GetFileName(dateiname).ToLower = "tac01.scr" Then
                 'momentan werden Weltkarten Fehlerhaft generiert
             Else
                 ' Second pass: any java process not recorded before the run is treated as left
@@ -656,10 +646,6 @@ Partial Public Class Form1
     ''' exception yields False instead of propagating.
     ''' </summary>
     Private Function DateiAttributSetzen(ByVal Dateiname As String, ByVal Attribut As FileAttributes) As Boolean
-        'Variabeln
-        Dim Prozess As String = Nothing
-        Dim Fehler_aufgetreten As Boolean = False
-
         'Try...
         Try
             File.SetAttributes(Dateiname, Attribut)

@@ -356,8 +356,6 @@ Partial Public Class Form1
                     gewählte_extension_folder.Add(".dat")
                 End If
 
-                Dim source As New DirectoryInfo(pfad_source)
-
                 Dim quelldatei As String
                 Dateiliste_folder.Clear()
 
