@@ -144,19 +144,19 @@ Partial Public Class Form1
                 Bild.Label2.Visible = True
                 Bild.zentrieren()
 
-                Dim download As String
+                Dim einzelbild As String
                 Dim gif_counter As Integer = 0
                 Dim alle_eizelbilder_als_Array() As String
 
                 alle_eizelbilder_als_Array = Directory.GetFiles(ZielFileName)
                 ' Only .gif files are counted. gif_counter is the 1-based position of the
                 ' previewed GIF among them. Without Shownext only the first GIF is previewed.
-                For Each download In alle_eizelbilder_als_Array
-                    If Path.GetExtension(download).ToLower = ".gif" Then
+                For Each einzelbild In alle_eizelbilder_als_Array
+                    If Path.GetExtension(einzelbild).ToLower = ".gif" Then
                         gif_counter += 1
                         Dim y1, x1 As Integer
-                        If File.Exists(download) Then
-                            Dim STREAM As New System.IO.FileStream(download, IO.FileMode.Open)
+                        If File.Exists(einzelbild) Then
+                            Dim STREAM As New System.IO.FileStream(einzelbild, IO.FileMode.Open)
                             Dim bild1 As New System.Drawing.Bitmap(STREAM)
                             y1 = bild1.Height
                             x1 = bild1.Width
@@ -184,7 +184,7 @@ Partial Public Class Form1
                                 Case Else
                                     MessageBox.Show("Case Else (1) in einzelbild_anzeigen", "WTF", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             End Select
-                            Bild.Label2.Text &= vbNewLine & vbNewLine & download
+                            Bild.Label2.Text &= vbNewLine & vbNewLine & einzelbild
                             Bild.Label2.Visible = True
                             Bild.zentrieren()
                         End If

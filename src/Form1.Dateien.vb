@@ -406,7 +406,7 @@ Partial Public Class Form1
         Dim datei_quelle_pck As String = ""
         Dim datei_quelle_tab As String = ""
 
-        Dim keinerline_ok As Boolean
+        Dim dateiline_ok As Boolean
         Dim tabline_ok As Boolean
         Dim pckline_ok As Boolean
 
@@ -429,19 +429,19 @@ Partial Public Class Form1
                     End If
                     ' Deleting only after a successful copy means a failed copy never loses the
                     ' source.
-                    keinerline_ok = False
+                    dateiline_ok = False
 
                     Try
                         ' The outcome is logged by a following call that completes this entry.
                         Log_hinzufügen(Dateiname, "Try to copy file '" & img_ziel & "' to '" & pfad_bilder_ordner & "' --> ", False)
                         My.Computer.FileSystem.CopyFile(img_ziel, IO.Path.Combine(pfad_bilder_ordner, IO.Path.GetFileName(img_ziel)), True)
-                        keinerline_ok = True
+                        dateiline_ok = True
                         Log_hinzufügen(Dateiname, "SUCCESSFUL", True)
                     Catch ex As Exception
                         Log_hinzufügen(Dateiname, "FAILED", True)
                     End Try
 
-                    If keinerline_ok Then
+                    If dateiline_ok Then
                         Try
                             Log_hinzufügen(Dateiname, "Try to delete file '" & img_ziel & "' --> ", False)
                             My.Computer.FileSystem.DeleteFile(img_ziel)

@@ -23,7 +23,7 @@ Partial Public Class Form1
         If bbtools(bbtools.Length - 1) Is Nothing = False Then
             ReDim Preserve bbtools(bbtools.Length)
         End If
-        bbtools(bbtools.Length - 1) = New KLasse_BBtools
+        bbtools(bbtools.Length - 1) = New Klasse_BBtools
         bbtools(bbtools.Length - 1).name = Path.GetFileNameWithoutExtension(name)
         bbtools(bbtools.Length - 1).path = Path.Combine(Pfad_bbtoolkit_ordner, Path.GetFileName(name))
     End Sub
@@ -88,7 +88,7 @@ Partial Public Class Form1
         ToolTip1.SetToolTip(Label_naming_single, "Without alternative filenaming the file 'MAN_3.SPK' will be saved as 'MAN_3.gif'" & vbCrLf & vbCrLf & "With alternative filenaming it will be saved as 'MAN_3 (selected palette).gif'")
         ToolTip1.SetToolTip(CheckBox_largetab, "This parameter is required for certain TFTD sets, such as most of those in the Units folder.")
         ToolTip1.SetToolTip(CheckBox_ignorepal, "This parameter causes the tool to ignore the palette data within your image files and respect the pixel indexes instead.")
-        ToolTip1.SetToolTip(Button2, "Here you can choose the folder where the extracted images will be stored." & vbCrLf & "Notice, that existing files will be overwritten without prompt!")
+        ToolTip1.SetToolTip(Button_outputfolder_select, "Here you can choose the folder where the extracted images will be stored." & vbCrLf & "Notice, that existing files will be overwritten without prompt!")
         ToolTip1.SetToolTip(ComboBox_naming_single, "Here you must choose the palette which is used to extract the images.")
         ToolTip1.SetToolTip(ComboBox_naming_multiple, "Here you must choose the palette which is used to extract the images.")
         ToolTip1.SetToolTip(ComboBox_naming_folder, "Here you must choose the palette which is used to extract the images.")
@@ -248,7 +248,7 @@ Partial Public Class Form1
             s.WriteLine("Pfad letzte Datei_backtogamefile: " & pfad_letzte_datei_backtogamefiles)
             s.WriteLine("PFAD source: " & pfad_source)
             s.WriteLine("Pfad letzte Datei_backtogamefolder: " & pfad_letztes_verzeichnis_backtogamefolder)
-            s.WriteLine("Tooltips: " & CheckBox1.Checked)
+            s.WriteLine("Tooltips: " & CheckBox_tooltips.Checked)
 
             s.Flush()
             s.Close()
@@ -306,7 +306,7 @@ Partial Public Class Form1
                     ' "False".
                     INFO_nicht_mehr_anzeigen = CBool(lesen.Substring(lesen.IndexOf(":") + 2))
                 ElseIf lesen.StartsWith("Tooltips: ") Then
-                    CheckBox1.Checked = CBool(lesen.Substring(lesen.IndexOf(":") + 2))
+                    CheckBox_tooltips.Checked = CBool(lesen.Substring(lesen.IndexOf(":") + 2))
                 ElseIf lesen.StartsWith("Pfad letzte Datei_backtogamefolder: ") Then
                     pfad_letztes_verzeichnis_backtogamefolder = lesen.Substring(lesen.IndexOf(":") + 2)
                 End If
@@ -325,32 +325,32 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Pfade_anzeigen()
-        DataGridView2.Rows.Clear()
-        DataGridView2.RowCount = 1
-        DataGridView2(0, 0).Value = pfad_bilder_ordner
+        DataGridView_outputfolder.Rows.Clear()
+        DataGridView_outputfolder.RowCount = 1
+        DataGridView_outputfolder(0, 0).Value = pfad_bilder_ordner
 
         DataGridView_sourcefolder.Rows.Clear()
         DataGridView_sourcefolder.RowCount = 1
         DataGridView_sourcefolder(0, 0).Value = pfad_source
 
-        DataGridView1.Rows.Clear()
-        DataGridView1.RowCount = 1
+        DataGridView_backtogame.Rows.Clear()
+        DataGridView_backtogame.RowCount = 1
         ' Any other value of File_or_Folder leaves the row blank.
         Select Case File_or_Folder
             Case "File"
                 ' The Try covers an empty or unset DateiListe_backtogamefile, leaving the cell
                 ' empty.
                 Try
-                    DataGridView1(0, 0).Value = DateiListe_backtogamefile(0)
+                    DataGridView_backtogame(0, 0).Value = DateiListe_backtogamefile(0)
                 Catch ex As Exception
 
                 End Try
             Case "Folder"
-                DataGridView1(0, 0).Value = pfad_letztes_verzeichnis_backtogamefolder
+                DataGridView_backtogame(0, 0).Value = pfad_letztes_verzeichnis_backtogamefolder
         End Select
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button_outputfolder_select.Click
         ' Folder changes are refused while an operation is running.
         If form_gesperrt Then
             MessageBox.Show("Please wait until the current operation has finished!", "Working! - Please wait...", MessageBoxButtons.OK, MessageBoxIcon.Information)

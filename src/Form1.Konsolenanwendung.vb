@@ -678,21 +678,21 @@ Partial Public Class Form1
                     java_anwendung(java_anwendung.Length - 1).ProcessName = p.ProcessName
                     java_anwendung(java_anwendung.Length - 1).ProcessID = p.Id
                 Else
-                    Dim process_new As Boolean = False
+                    Dim process_alt As Boolean = False
                     If java_anwendung(0) Is Nothing = False Then
                         For i = 0 To java_anwendung.Length - 1
-                            ' process_new is set True when the id was already recorded, so it
-                            ' stays False only for a process absent from the earlier snapshot.
+                            ' process_alt stays False only for a process absent from the earlier
+                            ' snapshot.
                             If java_anwendung(i).ProcessID = p.Id Then
                                 '-----------------Der Prozess ist "alt", d.h. er wurde vorher bereits gestartet
-                                process_new = True
+                                process_alt = True
                                 Exit For
                             End If
                         Next
                     End If
 
                     '-----------------
-                    If process_new = False Then
+                    If process_alt = False Then
                         If dont_ask_try_kill_java = False Then
                             showagain.Label2.Text = "It seems that Bomb Bloke's XCOM Toolkit depends in a loop," & vbCrLf _
                                 & "because you tried to extract a 'pck'-file as a 'spk'-file." & vbCrLf _

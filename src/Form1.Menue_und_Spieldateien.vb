@@ -20,7 +20,7 @@ Partial Public Class Form1
     End Class
 
     '------------------------------------------------------------------------------------------------
-    Public Class KLasse_BBtools
+    Public Class Klasse_BBtools
         Public path As String = String.Empty
         Public name As String = String.Empty
     End Class
@@ -54,7 +54,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles ComboBox_select_converter.SelectedIndexChanged
+    Private Sub ComboBox_select_converter_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_select_converter.SelectedIndexChanged
         If Einzelbild_geladen = False Then
             Exit Sub
         End If
@@ -89,12 +89,12 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
-        ' While formload is True, changes to CheckBox1 leave the tooltip settings untouched.
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_tooltips.CheckedChanged
+        ' While formload is True, changes to CheckBox_tooltips leave the tooltip settings untouched.
         If formload = True Then
             Exit Sub
         End If
-        If CheckBox1.Checked Then
+        If CheckBox_tooltips.Checked Then
             '--------------------------------------------------------------------------------------------------------
             ToolTip1.Active = True
             MenuStrip1.ShowItemToolTips = True
@@ -153,13 +153,13 @@ Partial Public Class Form1
 
         pfad_letztes_verzeichnis_backtogamefolder = FolderBrowserDialog1.SelectedPath
 
-        ' The most recent choice, file or folder, decides which branch Button1 runs.
+        ' The most recent choice, file or folder, decides which branch Button_start_backtogame runs.
         File_or_Folder = "Folder"
         Pfade_anzeigen()
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_start_backtogame.Click
         If form_gesperrt = True Then
             MessageBox.Show("Please wait until the current operation has finished!", "Working! - Please wait...", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub

@@ -2,8 +2,8 @@ Partial Class Form1
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Button_outputfolder_select As System.Windows.Forms.Button
+    Friend WithEvents DataGridView_outputfolder As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
@@ -52,7 +52,7 @@ Partial Class Form1
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents VisitModToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_tooltips As System.Windows.Forms.CheckBox
     Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
     Friend WithEvents RadioButton_toPCK As System.Windows.Forms.RadioButton
     Friend WithEvents MenuStrip3 As System.Windows.Forms.MenuStrip

@@ -12,8 +12,8 @@ Partial Class Form1
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.DataGridView2 = New System.Windows.Forms.DataGridView()
+        Me.Button_outputfolder_select = New System.Windows.Forms.Button()
+        Me.DataGridView_outputfolder = New System.Windows.Forms.DataGridView()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
@@ -61,9 +61,9 @@ Partial Class Form1
         Me.CheckBox_naming_folder = New System.Windows.Forms.CheckBox()
         Me.Label_naming_folder = New System.Windows.Forms.Label()
         Me.TabPage4 = New System.Windows.Forms.TabPage()
-        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.DataGridView_backtogame = New System.Windows.Forms.DataGridView()
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button_start_backtogame = New System.Windows.Forms.Button()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.CheckBox_ignorepal = New System.Windows.Forms.CheckBox()
         Me.CheckBox_largetab = New System.Windows.Forms.CheckBox()
@@ -78,9 +78,9 @@ Partial Class Form1
         Me.SelectFolderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox_tooltips = New System.Windows.Forms.CheckBox()
         Me.OpenFileDialog2 = New System.Windows.Forms.OpenFileDialog()
-        CType(Me.DataGridView2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DataGridView_outputfolder, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox1.SuspendLayout()
         Me.ToolStrip1.SuspendLayout()
         Me.GroupBox3.SuspendLayout()
@@ -96,34 +96,34 @@ Partial Class Form1
         CType(Me.DataGridView_sourcefolder, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox_select_palette_folder.SuspendLayout()
         Me.TabPage4.SuspendLayout()
-        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DataGridView_backtogame, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox2.SuspendLayout()
         Me.GroupBox_select_palette.SuspendLayout()
         Me.MenuStrip3.SuspendLayout()
         Me.SuspendLayout()
         '
-        'Button2
+        'Button_outputfolder_select
         '
-        Me.Button2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button2.Location = New System.Drawing.Point(500, 18)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(24, 23)
-        Me.Button2.TabIndex = 5
-        Me.Button2.Text = "..."
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.Button_outputfolder_select.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Button_outputfolder_select.Location = New System.Drawing.Point(500, 18)
+        Me.Button_outputfolder_select.Name = "Button_outputfolder_select"
+        Me.Button_outputfolder_select.Size = New System.Drawing.Size(24, 23)
+        Me.Button_outputfolder_select.TabIndex = 5
+        Me.Button_outputfolder_select.Text = "..."
+        Me.Button_outputfolder_select.UseVisualStyleBackColor = True
         '
-        'DataGridView2
+        'DataGridView_outputfolder
         '
-        Me.DataGridView2.AllowUserToAddRows = False
-        Me.DataGridView2.AllowUserToDeleteRows = False
-        Me.DataGridView2.AllowUserToOrderColumns = True
-        Me.DataGridView2.AllowUserToResizeColumns = False
-        Me.DataGridView2.AllowUserToResizeRows = False
-        Me.DataGridView2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.DataGridView_outputfolder.AllowUserToAddRows = False
+        Me.DataGridView_outputfolder.AllowUserToDeleteRows = False
+        Me.DataGridView_outputfolder.AllowUserToOrderColumns = True
+        Me.DataGridView_outputfolder.AllowUserToResizeColumns = False
+        Me.DataGridView_outputfolder.AllowUserToResizeRows = False
+        Me.DataGridView_outputfolder.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DataGridView2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView2.ColumnHeadersVisible = False
-        Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1})
+        Me.DataGridView_outputfolder.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView_outputfolder.ColumnHeadersVisible = False
+        Me.DataGridView_outputfolder.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1})
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -131,13 +131,13 @@ Partial Class Form1
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataGridView2.DefaultCellStyle = DataGridViewCellStyle1
-        Me.DataGridView2.Location = New System.Drawing.Point(12, 19)
-        Me.DataGridView2.Name = "DataGridView2"
-        Me.DataGridView2.ReadOnly = True
-        Me.DataGridView2.RowHeadersVisible = False
-        Me.DataGridView2.Size = New System.Drawing.Size(482, 21)
-        Me.DataGridView2.TabIndex = 4
+        Me.DataGridView_outputfolder.DefaultCellStyle = DataGridViewCellStyle1
+        Me.DataGridView_outputfolder.Location = New System.Drawing.Point(12, 19)
+        Me.DataGridView_outputfolder.Name = "DataGridView_outputfolder"
+        Me.DataGridView_outputfolder.ReadOnly = True
+        Me.DataGridView_outputfolder.RowHeadersVisible = False
+        Me.DataGridView_outputfolder.Size = New System.Drawing.Size(482, 21)
+        Me.DataGridView_outputfolder.TabIndex = 4
         '
         'DataGridViewTextBoxColumn1
         '
@@ -150,8 +150,8 @@ Partial Class Form1
         '
         Me.GroupBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GroupBox1.Controls.Add(Me.DataGridView2)
-        Me.GroupBox1.Controls.Add(Me.Button2)
+        Me.GroupBox1.Controls.Add(Me.DataGridView_outputfolder)
+        Me.GroupBox1.Controls.Add(Me.Button_outputfolder_select)
         Me.GroupBox1.Location = New System.Drawing.Point(13, 29)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(531, 54)
@@ -642,8 +642,8 @@ Partial Class Form1
         'TabPage4
         '
         Me.TabPage4.BackColor = System.Drawing.SystemColors.ControlDarkDark
-        Me.TabPage4.Controls.Add(Me.DataGridView1)
-        Me.TabPage4.Controls.Add(Me.Button1)
+        Me.TabPage4.Controls.Add(Me.DataGridView_backtogame)
+        Me.TabPage4.Controls.Add(Me.Button_start_backtogame)
         Me.TabPage4.Controls.Add(Me.GroupBox2)
         Me.TabPage4.Controls.Add(Me.MenuStrip3)
         Me.TabPage4.Location = New System.Drawing.Point(4, 22)
@@ -652,18 +652,18 @@ Partial Class Form1
         Me.TabPage4.TabIndex = 3
         Me.TabPage4.Text = "Convert to gamefile"
         '
-        'DataGridView1
+        'DataGridView_backtogame
         '
-        Me.DataGridView1.AllowUserToAddRows = False
-        Me.DataGridView1.AllowUserToDeleteRows = False
-        Me.DataGridView1.AllowUserToOrderColumns = True
-        Me.DataGridView1.AllowUserToResizeColumns = False
-        Me.DataGridView1.AllowUserToResizeRows = False
-        Me.DataGridView1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.DataGridView_backtogame.AllowUserToAddRows = False
+        Me.DataGridView_backtogame.AllowUserToDeleteRows = False
+        Me.DataGridView_backtogame.AllowUserToOrderColumns = True
+        Me.DataGridView_backtogame.AllowUserToResizeColumns = False
+        Me.DataGridView_backtogame.AllowUserToResizeRows = False
+        Me.DataGridView_backtogame.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView1.ColumnHeadersVisible = False
-        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn3})
+        Me.DataGridView_backtogame.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView_backtogame.ColumnHeadersVisible = False
+        Me.DataGridView_backtogame.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn3})
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -671,13 +671,13 @@ Partial Class Form1
         DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataGridView1.DefaultCellStyle = DataGridViewCellStyle3
-        Me.DataGridView1.Location = New System.Drawing.Point(14, 143)
-        Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.ReadOnly = True
-        Me.DataGridView1.RowHeadersVisible = False
-        Me.DataGridView1.Size = New System.Drawing.Size(477, 21)
-        Me.DataGridView1.TabIndex = 6
+        Me.DataGridView_backtogame.DefaultCellStyle = DataGridViewCellStyle3
+        Me.DataGridView_backtogame.Location = New System.Drawing.Point(14, 143)
+        Me.DataGridView_backtogame.Name = "DataGridView_backtogame"
+        Me.DataGridView_backtogame.ReadOnly = True
+        Me.DataGridView_backtogame.RowHeadersVisible = False
+        Me.DataGridView_backtogame.Size = New System.Drawing.Size(477, 21)
+        Me.DataGridView_backtogame.TabIndex = 6
         '
         'DataGridViewTextBoxColumn3
         '
@@ -686,16 +686,16 @@ Partial Class Form1
         Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
         Me.DataGridViewTextBoxColumn3.ReadOnly = True
         '
-        'Button1
+        'Button_start_backtogame
         '
-        Me.Button1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.Button_start_backtogame.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button1.Location = New System.Drawing.Point(13, 169)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(479, 23)
-        Me.Button1.TabIndex = 28
-        Me.Button1.Text = "START"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.Button_start_backtogame.Location = New System.Drawing.Point(13, 169)
+        Me.Button_start_backtogame.Name = "Button_start_backtogame"
+        Me.Button_start_backtogame.Size = New System.Drawing.Size(479, 23)
+        Me.Button_start_backtogame.TabIndex = 28
+        Me.Button_start_backtogame.Text = "START"
+        Me.Button_start_backtogame.UseVisualStyleBackColor = True
         '
         'GroupBox2
         '
@@ -849,19 +849,19 @@ Partial Class Form1
         Me.ToolTip1.ToolTipIcon = System.Windows.Forms.ToolTipIcon.Info
         Me.ToolTip1.ToolTipTitle = "Information"
         '
-        'CheckBox1
+        'CheckBox_tooltips
         '
-        Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.BackColor = System.Drawing.SystemColors.ControlDark
-        Me.CheckBox1.Checked = True
-        Me.CheckBox1.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox1.Location = New System.Drawing.Point(113, 5)
-        Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(63, 17)
-        Me.CheckBox1.TabIndex = 23
-        Me.CheckBox1.Text = "Tooltips"
-        Me.ToolTip1.SetToolTip(Me.CheckBox1, "Here you can turn on / off the tooltips")
-        Me.CheckBox1.UseVisualStyleBackColor = False
+        Me.CheckBox_tooltips.AutoSize = True
+        Me.CheckBox_tooltips.BackColor = System.Drawing.SystemColors.ControlDark
+        Me.CheckBox_tooltips.Checked = True
+        Me.CheckBox_tooltips.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CheckBox_tooltips.Location = New System.Drawing.Point(113, 5)
+        Me.CheckBox_tooltips.Name = "CheckBox_tooltips"
+        Me.CheckBox_tooltips.Size = New System.Drawing.Size(63, 17)
+        Me.CheckBox_tooltips.TabIndex = 23
+        Me.CheckBox_tooltips.Text = "Tooltips"
+        Me.ToolTip1.SetToolTip(Me.CheckBox_tooltips, "Here you can turn on / off the tooltips")
+        Me.CheckBox_tooltips.UseVisualStyleBackColor = False
         '
         'OpenFileDialog2
         '
@@ -873,7 +873,7 @@ Partial Class Form1
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.ControlDarkDark
         Me.ClientSize = New System.Drawing.Size(555, 358)
-        Me.Controls.Add(Me.CheckBox1)
+        Me.Controls.Add(Me.CheckBox_tooltips)
         Me.Controls.Add(Me.ProgressBar1)
         Me.Controls.Add(Me.GroupBox3)
         Me.Controls.Add(Me.ToolStrip1)
@@ -883,7 +883,7 @@ Partial Class Form1
         Me.MinimumSize = New System.Drawing.Size(571, 397)
         Me.Name = "Form1"
         Me.Text = "XCOM Image Extractor"
-        CType(Me.DataGridView2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DataGridView_outputfolder, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()
@@ -910,7 +910,7 @@ Partial Class Form1
         Me.GroupBox_select_palette_folder.PerformLayout()
         Me.TabPage4.ResumeLayout(False)
         Me.TabPage4.PerformLayout()
-        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DataGridView_backtogame, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
         Me.GroupBox_select_palette.ResumeLayout(False)

@@ -37,9 +37,9 @@ Partial Public Class Form1
     Friend WithEvents CheckBox_ignorepal As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox_largetab As System.Windows.Forms.CheckBox
     Friend WithEvents SelectFolderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button_start_backtogame As System.Windows.Forms.Button
     Friend WithEvents OpenFileDialog2 As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridView_backtogame As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
 
 #Region "Dim-bereich"
@@ -166,7 +166,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' One-slot array as well, so growing it needs ReDim Preserve or existing entries are lost.
     ''' </summary>
-    Dim bbtools(0) As KLasse_BBtools
+    Dim bbtools(0) As Klasse_BBtools
 
 #End Region
 

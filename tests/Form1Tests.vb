@@ -40,7 +40,7 @@ Public Class Form1Tests
                 Assert.True(Directory.Exists(Path.Combine(Path.GetDirectoryName(u.Toolkit), ordner)), ordner)
             Next
             Assert.Equal(12, u.Feld("ComboBox_select_converter").Items.Count)
-            Assert.Equal(u.Ausgabe, u.Feld("DataGridView2")(0, 0).Value)
+            Assert.Equal(u.Ausgabe, u.Feld("DataGridView_outputfolder")(0, 0).Value)
             Assert.True(Umgebung.Formular("Bild").Visible)
 
             ' Ein Prüfskript, das nach seiner Kopfzeile auf Eingabe wartet, hält den Start nicht auf.
@@ -60,7 +60,7 @@ Public Class Form1Tests
             u.Feld("pfad_letzte_datei_multiple").Add(datei)
             u.Feld("pfad_letzte_datei_multiple").Add(Path.Combine(u.Spiel, "weg.spk"))
             u.Setzen("pfad_source", u.Spiel)
-            u.Feld("CheckBox1").Checked = False
+            u.Feld("CheckBox_tooltips").Checked = False
             Assert.False(u.Feld("ToolTip1").Active)
             u.Aufruf("Form1_FormClosing", Nothing, New FormClosingEventArgs(CloseReason.UserClosing, False))
 
@@ -76,7 +76,7 @@ Public Class Form1Tests
             Assert.Equal(u.Ausgabe, u.Feld("pfad_bilder_ordner"))
             Assert.Equal(u.Toolkit, u.Feld("Pfad_bbtoolkit_ordner"))
             Assert.True(u.Feld("INFO_nicht_mehr_anzeigen"))
-            Assert.False(u.Feld("CheckBox1").Checked)
+            Assert.False(u.Feld("CheckBox_tooltips").Checked)
         End Using
     End Sub
 
