@@ -44,7 +44,8 @@ Public Class Form1Tests
             Assert.True(Umgebung.Formular("Bild").Visible)
 
             ' Ein Prüfskript, das nach seiner Kopfzeile auf Eingabe wartet, hält den Start nicht auf.
-            File.WriteAllText(Path.Combine(u.Toolkit, "spk2gif.bat"), "#!/bin/sh" & vbLf & "echo 'SPK to GIF Converter'" & vbLf & "timeout 20 head -n 1 >/dev/null" & vbLf)
+            ' Wie das Toolkit bleibt es danach noch offen, bis das Programm es beendet.
+            File.WriteAllText(Path.Combine(u.Toolkit, "spk2gif.bat"), "#!/bin/sh" & vbLf & "echo 'SPK to GIF Converter'" & vbLf & "timeout 20 head -n 1 >/dev/null" & vbLf & "exec >&- 2>&-" & vbLf & "sleep 5" & vbLf)
             Dim uhr As Stopwatch = Stopwatch.StartNew
             u.Aufruf("Check_java")
             Assert.True(uhr.Elapsed.TotalSeconds < 10, uhr.Elapsed.ToString)
