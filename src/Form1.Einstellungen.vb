@@ -350,7 +350,7 @@ Partial Public Class Form1
         End Select
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button_outputfolder_select.Click
+    Private Sub Button_outputfolder_select_Click(sender As Object, e As EventArgs) Handles Button_outputfolder_select.Click
         ' Folder changes are refused while an operation is running.
         If form_gesperrt Then
             MessageBox.Show("Please wait until the current operation has finished!", "Working! - Please wait...", MessageBoxButtons.OK, MessageBoxIcon.Information)

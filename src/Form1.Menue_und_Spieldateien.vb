@@ -89,7 +89,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_tooltips.CheckedChanged
+    Private Sub CheckBox_tooltips_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_tooltips.CheckedChanged
         ' While formload is True, changes to CheckBox_tooltips leave the tooltip settings untouched.
         If formload = True Then
             Exit Sub
@@ -159,7 +159,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_start_backtogame.Click
+    Private Sub Button_start_backtogame_Click(sender As Object, e As EventArgs) Handles Button_start_backtogame.Click
         If form_gesperrt = True Then
             MessageBox.Show("Please wait until the current operation has finished!", "Working! - Please wait...", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
